@@ -1,0 +1,2 @@
+' The Domain singleton is shared by every test: run them one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
