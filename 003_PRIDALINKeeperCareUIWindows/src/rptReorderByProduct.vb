@@ -1,0 +1,11 @@
+''' <summary>
+''' Generated class of the report rptReorderByProduct.rpt: bins to refill, by product, listed from the MachineBins table.
+''' </summary>
+Public Class rptReorderByProduct
+    Inherits DateRangeReport
+
+    Public Sub New()
+        MyBase.New("rptReorderByProduct.rpt", "MachineBins")
+    End Sub
+
+End Class
