@@ -257,6 +257,8 @@ Public Class frmReports
                         frmLowBinInventoryViewer.ShowDialog()
                     Case "Low Machine Inventory"
                         frmLowMachineInventoryViewer.ShowDialog()
+                    Case "Low Product Inventory"
+                        frmLowProductInventoryViewer.ShowDialog()
                     Case "Reorder By Product"
                         frmReorderByProductViewer.ShowDialog()
                 End Select
