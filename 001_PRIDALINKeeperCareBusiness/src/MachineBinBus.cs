@@ -307,48 +307,48 @@ namespace PRIDALIN.KeeperCare.Business
 			workbook.SummaryInformation = siInfo;
 
 			///create a worksheet with NPOI HSSFSheet
-			NPOI.HSSF.UserModel.HSSFSheet sheet1 = workbook.CreateSheet("Sheet1");
+			NPOI.HSSF.UserModel.HSSFSheet sheet1 = (NPOI.HSSF.UserModel.HSSFSheet)workbook.CreateSheet("Sheet1");
 
 			///create cell style object of NPOI.HSSF.UserModel.HSSFCellStyle for add style of fonts
-			NPOI.HSSF.UserModel.HSSFFont boldFont = workbook.CreateFont();
-			boldFont.Boldweight = NPOI.HSSF.UserModel.HSSFFont.BOLDWEIGHT_BOLD;
+			NPOI.HSSF.UserModel.HSSFFont boldFont = (NPOI.HSSF.UserModel.HSSFFont)workbook.CreateFont();
+			boldFont.IsBold = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csTitle = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csTitle = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csTitle.SetFont(boldFont);
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csPrice = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csPrice = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csPrice.SetFont(boldFont);
-			csPrice.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_RIGHT;
+			csPrice.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Right;
 			csPrice.DataFormat = 8;
 
-			NPOI.HSSF.UserModel.HSSFFont headerFont = workbook.CreateFont();
-			headerFont.Underline = NPOI.HSSF.UserModel.HSSFFont.U_SINGLE;
+			NPOI.HSSF.UserModel.HSSFFont headerFont = (NPOI.HSSF.UserModel.HSSFFont)workbook.CreateFont();
+			headerFont.Underline = NPOI.SS.UserModel.FontUnderlineType.Single;
 
 			/* Creating the column headers */
-			NPOI.HSSF.UserModel.HSSFCellStyle csHeader = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csHeader = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csHeader.SetFont(headerFont);
 			csHeader.WrapText = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csData = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csData = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csData.WrapText = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csDataPrice = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csDataPrice = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csDataPrice.DataFormat = 8;
 
 			/* Report title */
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(0), 0, report, csTitle);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(2), 0, @"Report dated: " + string.Format(@"{0:yyyy-MM-dd}", DateTime.Today));
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(0, sheet1), 0, report, csTitle);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(2, sheet1), 0, @"Report dated: " + string.Format(@"{0:yyyy-MM-dd}", DateTime.Today));
 
 			/* Create Column Headers */
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 0, @"Machine", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 1, @"Bin", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 2, @"Part #", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 3, @"Product", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 4, @"Current Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 5, @"Min Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 6, @"Order Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 7, @"Vendor", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 8, @"Price", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 0, @"Machine", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 1, @"Bin", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 2, @"Part #", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 3, @"Product", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 4, @"Current Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 5, @"Min Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 6, @"Order Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 7, @"Vendor", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 8, @"Price", csHeader);
 
 			//set sheet orientation to landscape
 			sheet1.PrintSetup.Landscape = true;
@@ -378,7 +378,7 @@ namespace PRIDALIN.KeeperCare.Business
 			// the table gets a single italic line.
 			if (pridalinDataSetSingleton.PRIDALINDataSet.MachineBins.Count == 0)
 			{
-				NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 0, @"No data to report.");
+				NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 0, @"No data to report.");
 				emailBody.AppendLine(@"<tr><td colspan='9'><i>No data to report.</i></td></tr>");
 			}
 			else
@@ -393,23 +393,23 @@ namespace PRIDALIN.KeeperCare.Business
 					// with the current culture's currency format.
 					emailCSV.AppendLine(@"""" + myDS["MachinesId"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["MachineBinsBin"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["ProductsPartNum"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["ProductsDescription"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["MachineBinsCurrentQty"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["MachineBinsMinQty"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["ProductsOrderQty"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["VendorsName"].ToString().Replace(@"""", @"""""") + @""",""" + string.Format(@"{0:C}", myDS["ProductsPrice"]) + @"""");
 
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 0, myDS["MachinesId"].ToString(), csData);
-					NPOI.HSSF.UserModel.HSSFCell cell1 = sheet1.CreateRow(rowNum).CreateCell(1);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 0, myDS["MachinesId"].ToString(), csData);
+					NPOI.HSSF.UserModel.HSSFCell cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(1);
 					cell1.SetCellValue(Convert.ToDouble(myDS["MachineBinsBin"]));
 
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 2, myDS["ProductsPartNum"].ToString(), csData);
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 3, myDS["ProductsDescription"].ToString(), csData);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 2, myDS["ProductsPartNum"].ToString(), csData);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 3, myDS["ProductsDescription"].ToString(), csData);
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(4);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(4);
 					cell1.SetCellValue(Convert.ToDouble(myDS["MachineBinsCurrentQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(5);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(5);
 					cell1.SetCellValue(Convert.ToDouble(myDS["MachineBinsMinQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(6);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(6);
 					cell1.SetCellValue(Convert.ToDouble(myDS["ProductsOrderQty"]));
 
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 7, myDS["VendorsName"].ToString(), csData);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 7, myDS["VendorsName"].ToString(), csData);
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(8);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(8);
 					cell1.SetCellValue(Convert.ToDouble(myDS["ProductsPrice"]));
 					cell1.CellStyle = csDataPrice;
 
@@ -483,15 +483,15 @@ namespace PRIDALIN.KeeperCare.Business
 			ref double extPriceSubTotal)
 		{
 			///format and define cells ...
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 5, @"Pkgs to Reorder: ", csTitle1);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 5, @"Pkgs to Reorder: ", csTitle1);
 
-			NPOI.HSSF.UserModel.HSSFCell cell1 = sheet1.CreateRow(rowNum).CreateCell(6);
+			NPOI.HSSF.UserModel.HSSFCell cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(6);
 			cell1.SetCellValue(Convert.ToDouble(extQtySubTotal));
 			cell1.CellStyle = csTitle;
 
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 7, @"Reorder Value: ", csTitle1);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 7, @"Reorder Value: ", csTitle1);
 
-			cell1 = sheet1.CreateRow(rowNum).CreateCell(8);
+			cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(8);
 			cell1.SetCellValue(Convert.ToDouble(extPriceSubTotal));
 			cell1.CellStyle = csPrice1;
 			rowNum++;
@@ -545,72 +545,72 @@ namespace PRIDALIN.KeeperCare.Business
 			workbook.SummaryInformation = siInfo;
 
 			///create a worksheet with NPOI HSSFSheet
-			NPOI.HSSF.UserModel.HSSFSheet sheet1 = workbook.CreateSheet("Sheet1");
+			NPOI.HSSF.UserModel.HSSFSheet sheet1 = (NPOI.HSSF.UserModel.HSSFSheet)workbook.CreateSheet("Sheet1");
 
 			///create cell style object of NPOI.HSSF.UserModel.HSSFCellStyle for add style of fonts
-			NPOI.HSSF.UserModel.HSSFFont boldFont = workbook.CreateFont();
-			boldFont.Boldweight = NPOI.HSSF.UserModel.HSSFFont.BOLDWEIGHT_BOLD;
+			NPOI.HSSF.UserModel.HSSFFont boldFont = (NPOI.HSSF.UserModel.HSSFFont)workbook.CreateFont();
+			boldFont.IsBold = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csTitle = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csTitle = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csTitle.SetFont(boldFont);
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csTitle1 = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csTitle1 = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csTitle1.SetFont(boldFont);
-			csTitle1.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_RIGHT;
+			csTitle1.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Right;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csMachine = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csMachine = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csMachine.SetFont(boldFont);
-			csMachine.FillForegroundColor = NPOI.HSSF.Util.HSSFColor.LIGHT_GREEN.index;
-			csMachine.FillPattern = NPOI.HSSF.UserModel.HSSFCellStyle.SOLID_FOREGROUND;
+			csMachine.FillForegroundColor = NPOI.HSSF.Util.HSSFColor.LightGreen.Index;
+			csMachine.FillPattern = NPOI.SS.UserModel.FillPattern.SolidForeground;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csProduct = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csProduct = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csProduct.SetFont(boldFont);
-			csProduct.FillForegroundColor = NPOI.HSSF.Util.HSSFColor.GREY_25_PERCENT.index;
-			csProduct.FillPattern = NPOI.HSSF.UserModel.HSSFCellStyle.SOLID_FOREGROUND;
+			csProduct.FillForegroundColor = NPOI.HSSF.Util.HSSFColor.Grey25Percent.Index;
+			csProduct.FillPattern = NPOI.SS.UserModel.FillPattern.SolidForeground;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csPrice1 = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csPrice1 = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csPrice1.SetFont(boldFont);
-			csPrice1.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_RIGHT;
+			csPrice1.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Right;
 			csPrice1.DataFormat = 8;
 
-			NPOI.HSSF.UserModel.HSSFFont headerFont = workbook.CreateFont();
-			headerFont.Underline = NPOI.HSSF.UserModel.HSSFFont.U_SINGLE;
+			NPOI.HSSF.UserModel.HSSFFont headerFont = (NPOI.HSSF.UserModel.HSSFFont)workbook.CreateFont();
+			headerFont.Underline = NPOI.SS.UserModel.FontUnderlineType.Single;
 
 			/* Creating the column headers */
-			NPOI.HSSF.UserModel.HSSFCellStyle csHeader = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csHeader = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csHeader.SetFont(headerFont);
 			csHeader.WrapText = true;
-			csHeader.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_CENTER;
+			csHeader.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Center;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csData = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csData = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csData.WrapText = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csDataPrice = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csDataPrice = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csDataPrice.DataFormat = 8;
 
 			// Passed to createSubTotal as its price style for the value cell.
-			NPOI.HSSF.UserModel.HSSFCellStyle qty1 = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle qty1 = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			qty1.DataFormat = 8;
 			qty1.SetFont(boldFont);
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csMachine1 = workbook.CreateCellStyle();
-			csMachine1.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_RIGHT;
+			NPOI.HSSF.UserModel.HSSFCellStyle csMachine1 = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
+			csMachine1.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Right;
 
 			/* Report title */
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(0), 0, report, csTitle);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(2), 0, @"Report dated: " + string.Format(@"{0:yyyy-MM-dd}", DateTime.Today));
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(0, sheet1), 0, report, csTitle);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(2, sheet1), 0, @"Report dated: " + string.Format(@"{0:yyyy-MM-dd}", DateTime.Today));
 
 			/* Create Column Headers */
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 0, @"Bin", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 1, @"Min Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 2, @"Max Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 3, @"Current Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 4, @"Pkg Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 5, @"Reorder Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 6, @"Ext Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 7, @"Unit Price", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 8, @"Ext Price", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 9, @"Fill Quantity", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 0, @"Bin", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 1, @"Min Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 2, @"Max Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 3, @"Current Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 4, @"Pkg Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 5, @"Reorder Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 6, @"Ext Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 7, @"Unit Price", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 8, @"Ext Price", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 9, @"Fill Quantity", csHeader);
 
 			//set sheet orientation to landscape
 			sheet1.PrintSetup.Landscape = true;
@@ -686,12 +686,12 @@ namespace PRIDALIN.KeeperCare.Business
 						}
 
 						hasMachineId = rdr["MachinesId"].ToString();
-						NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 0, "  Machine: " + rdr["MachinesId"].ToString(), csMachine);
-						cell1 = sheet1.CreateRow(rowNum).CreateCell(1);
+						NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 0, "  Machine: " + rdr["MachinesId"].ToString(), csMachine);
+						cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(1);
 						cell1.CellStyle = csMachine;
-						cell1 = sheet1.CreateRow(rowNum).CreateCell(2);
+						cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(2);
 						cell1.CellStyle = csMachine;
-						cell1 = sheet1.CreateRow(rowNum).CreateCell(3);
+						cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(3);
 						cell1.CellStyle = csMachine;
 
 						rowNum++;
@@ -727,12 +727,12 @@ namespace PRIDALIN.KeeperCare.Business
 						// shaded across the full width before the two labels are written.
 						for (int i = 0; i < 10; i++)
 						{
-							cell1 = sheet1.CreateRow(rowNum).CreateCell(i);
+							cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(i);
 							cell1.CellStyle = csProduct;
 						}
 
-						NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 0, "     Part #: " + rdr["ProductsPartNum"].ToString(), csProduct);
-						NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 3, "Description: " + rdr["ProductsDescription"].ToString(), csProduct);
+						NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 0, "     Part #: " + rdr["ProductsPartNum"].ToString(), csProduct);
+						NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 3, "Description: " + rdr["ProductsDescription"].ToString(), csProduct);
 						rowNum++;
 
 
@@ -773,34 +773,34 @@ namespace PRIDALIN.KeeperCare.Business
 						@""",""" + string.Format(@"{0:C}", ExtPrice) +
 						@""",""""");
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(0);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(0);
 					cell1.SetCellValue(Convert.ToDouble(rdr["MachineBinsBin"]));
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(1);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(1);
 					cell1.SetCellValue(Convert.ToDouble(rdr["MachineBinsMinQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(2);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(2);
 					cell1.SetCellValue(Convert.ToDouble(rdr["MachineBinsMaxQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(3);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(3);
 					cell1.SetCellValue(Convert.ToDouble(rdr["MachineBinsCurrentQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(4);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(4);
 					cell1.SetCellValue(Convert.ToDouble(rdr["ProductsPackageQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(5);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(5);
 					cell1.SetCellValue(ReorderQty);
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(6);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(6);
 					cell1.SetCellValue(ExtQty);
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(7);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(7);
 					cell1.SetCellValue(Convert.ToDouble(rdr["ProductsPrice"]));
 					cell1.CellStyle = csDataPrice;
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(8);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(8);
 					cell1.SetCellValue(ExtPrice);
 					cell1.CellStyle = csDataPrice;
 
 					// The fill-quantity column gets a blank underline on every bin line. The CSV
 					// leaves that field empty.
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 9, @"______", csMachine1);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 9, @"______", csMachine1);
 
 					rowNum++;
 
@@ -848,7 +848,7 @@ namespace PRIDALIN.KeeperCare.Business
 			// the report shows "No data to report." even though the query returned rows.
 			if (foundRows == false)
 			{
-				NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 0, @"No data to report.");
+				NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 0, @"No data to report.");
 				emailBody.AppendLine(@"<tr><td colspan='9'><i>No data to report.</i></td></tr>");
 			}
 
@@ -924,48 +924,48 @@ namespace PRIDALIN.KeeperCare.Business
 			workbook.SummaryInformation = siInfo;
 
 			///create a worksheet with NPOI HSSFSheet
-			NPOI.HSSF.UserModel.HSSFSheet sheet1 = workbook.CreateSheet("Sheet1");
+			NPOI.HSSF.UserModel.HSSFSheet sheet1 = (NPOI.HSSF.UserModel.HSSFSheet)workbook.CreateSheet("Sheet1");
 
 			///create cell style object of NPOI.HSSF.UserModel.HSSFCellStyle for add style of fonts
-			NPOI.HSSF.UserModel.HSSFFont boldFont = workbook.CreateFont();
-			boldFont.Boldweight = NPOI.HSSF.UserModel.HSSFFont.BOLDWEIGHT_BOLD;
+			NPOI.HSSF.UserModel.HSSFFont boldFont = (NPOI.HSSF.UserModel.HSSFFont)workbook.CreateFont();
+			boldFont.IsBold = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csTitle = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csTitle = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csTitle.SetFont(boldFont);
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csPrice = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csPrice = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csPrice.SetFont(boldFont);
-			csPrice.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_RIGHT;
+			csPrice.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Right;
 			csPrice.DataFormat = 8;
 
-			NPOI.HSSF.UserModel.HSSFFont headerFont = workbook.CreateFont();
-			headerFont.Underline = NPOI.HSSF.UserModel.HSSFFont.U_SINGLE;
+			NPOI.HSSF.UserModel.HSSFFont headerFont = (NPOI.HSSF.UserModel.HSSFFont)workbook.CreateFont();
+			headerFont.Underline = NPOI.SS.UserModel.FontUnderlineType.Single;
 
 			/* Creating the column headers */
-			NPOI.HSSF.UserModel.HSSFCellStyle csHeader = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csHeader = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csHeader.SetFont(headerFont);
 			csHeader.WrapText = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csData = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csData = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csData.WrapText = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csDataPrice = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csDataPrice = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csDataPrice.DataFormat = 8;
 
 			/* Report title */
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(0), 0, report, csTitle);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(2), 0, @"Report dated: " + string.Format(@"{0:yyyy-MM-dd}", DateTime.Today));
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(0, sheet1), 0, report, csTitle);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(2, sheet1), 0, @"Report dated: " + string.Format(@"{0:yyyy-MM-dd}", DateTime.Today));
 
 			/* Create Column Headers */
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 0, @"Machine", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 1, @"Bin", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 2, @"Part #", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 3, @"Product", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 4, @"Current Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 5, @"Min Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 6, @"Order Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 7, @"Vendor", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 8, @"Price", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 0, @"Machine", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 1, @"Bin", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 2, @"Part #", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 3, @"Product", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 4, @"Current Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 5, @"Min Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 6, @"Order Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 7, @"Vendor", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 8, @"Price", csHeader);
 
 			//set sheet orientation to landscape
 			sheet1.PrintSetup.Landscape = true;
@@ -993,7 +993,7 @@ namespace PRIDALIN.KeeperCare.Business
 
 			if (pridalinDataSetSingleton.PRIDALINDataSet.MachineBins.Count == 0)
 			{
-				NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 0, @"No data to report.");
+				NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 0, @"No data to report.");
 				emailBody.AppendLine(@"<tr><td colspan='9'><i>No data to report.</i></td></tr>");
 			}
 			else
@@ -1005,23 +1005,23 @@ namespace PRIDALIN.KeeperCare.Business
 				{
 					emailCSV.AppendLine(@"""" + myDS["MachinesId"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["MachineBinsBin"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["ProductsPartNum"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["ProductsDescription"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["MachineBinsCurrentQty"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["MachineBinsMinQty"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["ProductsOrderQty"].ToString().Replace(@"""", @"""""") + @""",""" + myDS["VendorsName"].ToString().Replace(@"""", @"""""") + @""",""" + string.Format(@"{0:C}", myDS["ProductsPrice"]) + @"""");
 
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 0, myDS["MachinesId"].ToString(), csData);
-					NPOI.HSSF.UserModel.HSSFCell cell1 = sheet1.CreateRow(rowNum).CreateCell(1);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 0, myDS["MachinesId"].ToString(), csData);
+					NPOI.HSSF.UserModel.HSSFCell cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(1);
 					cell1.SetCellValue(Convert.ToDouble(myDS["MachineBinsBin"]));
 
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 2, myDS["ProductsPartNum"].ToString(), csData);
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 3, myDS["ProductsDescription"].ToString(), csData);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 2, myDS["ProductsPartNum"].ToString(), csData);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 3, myDS["ProductsDescription"].ToString(), csData);
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(4);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(4);
 					cell1.SetCellValue(Convert.ToDouble(myDS["MachineBinsCurrentQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(5);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(5);
 					cell1.SetCellValue(Convert.ToDouble(myDS["MachineBinsMinQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(6);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(6);
 					cell1.SetCellValue(Convert.ToDouble(myDS["ProductsOrderQty"]));
 
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 7, myDS["VendorsName"].ToString(), csData);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 7, myDS["VendorsName"].ToString(), csData);
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(8);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(8);
 					cell1.SetCellValue(Convert.ToDouble(myDS["ProductsPrice"]));
 					cell1.CellStyle = csDataPrice;
 
@@ -1109,71 +1109,71 @@ namespace PRIDALIN.KeeperCare.Business
 			workbook.SummaryInformation = siInfo;
 
 			///create a worksheet with NPOI HSSFSheet
-			NPOI.HSSF.UserModel.HSSFSheet sheet1 = workbook.CreateSheet("Sheet1");
+			NPOI.HSSF.UserModel.HSSFSheet sheet1 = (NPOI.HSSF.UserModel.HSSFSheet)workbook.CreateSheet("Sheet1");
 
 			///create cell style object of NPOI.HSSF.UserModel.HSSFCellStyle for add style of fonts
-			NPOI.HSSF.UserModel.HSSFFont boldFont = workbook.CreateFont();
-			boldFont.Boldweight = NPOI.HSSF.UserModel.HSSFFont.BOLDWEIGHT_BOLD;
+			NPOI.HSSF.UserModel.HSSFFont boldFont = (NPOI.HSSF.UserModel.HSSFFont)workbook.CreateFont();
+			boldFont.IsBold = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csTitle = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csTitle = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csTitle.SetFont(boldFont);
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csTitle1 = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csTitle1 = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csTitle1.SetFont(boldFont);
-			csTitle1.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_RIGHT;
+			csTitle1.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Right;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csMachine = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csMachine = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csMachine.SetFont(boldFont);
-			csMachine.FillForegroundColor = NPOI.HSSF.Util.HSSFColor.LIGHT_GREEN.index;
-			csMachine.FillPattern = NPOI.HSSF.UserModel.HSSFCellStyle.SOLID_FOREGROUND;
+			csMachine.FillForegroundColor = NPOI.HSSF.Util.HSSFColor.LightGreen.Index;
+			csMachine.FillPattern = NPOI.SS.UserModel.FillPattern.SolidForeground;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csProduct = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csProduct = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csProduct.SetFont(boldFont);
-			csProduct.FillForegroundColor = NPOI.HSSF.Util.HSSFColor.GREY_25_PERCENT.index;
-			csProduct.FillPattern = NPOI.HSSF.UserModel.HSSFCellStyle.SOLID_FOREGROUND;
+			csProduct.FillForegroundColor = NPOI.HSSF.Util.HSSFColor.Grey25Percent.Index;
+			csProduct.FillPattern = NPOI.SS.UserModel.FillPattern.SolidForeground;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csPrice1 = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csPrice1 = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csPrice1.SetFont(boldFont);
-			csPrice1.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_RIGHT;
+			csPrice1.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Right;
 			csPrice1.DataFormat = 8;
 
-			NPOI.HSSF.UserModel.HSSFFont headerFont = workbook.CreateFont();
-			headerFont.Underline = NPOI.HSSF.UserModel.HSSFFont.U_SINGLE;
+			NPOI.HSSF.UserModel.HSSFFont headerFont = (NPOI.HSSF.UserModel.HSSFFont)workbook.CreateFont();
+			headerFont.Underline = NPOI.SS.UserModel.FontUnderlineType.Single;
 
 			/* Creating the column headers */
-			NPOI.HSSF.UserModel.HSSFCellStyle csHeader = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csHeader = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csHeader.SetFont(headerFont);
 			csHeader.WrapText = true;
-			csHeader.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_CENTER;
+			csHeader.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Center;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csData = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csData = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csData.WrapText = true;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csDataPrice = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle csDataPrice = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			csDataPrice.DataFormat = 8;
 
-			NPOI.HSSF.UserModel.HSSFCellStyle qty1 = workbook.CreateCellStyle();
+			NPOI.HSSF.UserModel.HSSFCellStyle qty1 = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
 			qty1.DataFormat = 8;
 			qty1.SetFont(boldFont);
 
-			NPOI.HSSF.UserModel.HSSFCellStyle csMachine1 = workbook.CreateCellStyle();
-			csMachine1.Alignment = NPOI.HSSF.UserModel.HSSFCellStyle.ALIGN_RIGHT;
+			NPOI.HSSF.UserModel.HSSFCellStyle csMachine1 = (NPOI.HSSF.UserModel.HSSFCellStyle)workbook.CreateCellStyle();
+			csMachine1.Alignment = NPOI.SS.UserModel.HorizontalAlignment.Right;
 
 			/* Report title */
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(0), 0, report, csTitle);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(2), 0, @"Report dated: " + string.Format(@"{0:yyyy-MM-dd}", DateTime.Today));
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(0, sheet1), 0, report, csTitle);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(2, sheet1), 0, @"Report dated: " + string.Format(@"{0:yyyy-MM-dd}", DateTime.Today));
 
 			/* Create Column Headers */
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 0, @"Bin", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 1, @"Min Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 2, @"Max Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 3, @"Current Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 4, @"Pkg Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 5, @"Reorder Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 6, @"Ext Qty", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 7, @"Unit Price", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 8, @"Ext Price", csHeader);
-			NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 9, @"Fill Quantity", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 0, @"Bin", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 1, @"Min Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 2, @"Max Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 3, @"Current Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 4, @"Pkg Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 5, @"Reorder Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 6, @"Ext Qty", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 7, @"Unit Price", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 8, @"Ext Price", csHeader);
+			NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 9, @"Fill Quantity", csHeader);
 
 			//set sheet orientation to landscape
 			sheet1.PrintSetup.Landscape = true;
@@ -1243,12 +1243,12 @@ namespace PRIDALIN.KeeperCare.Business
 						}
 
 						hasMachineId = rdr["MachinesId"].ToString();
-						NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 0, "  Machine: " + rdr["MachinesId"].ToString(), csMachine);
-						cell1 = sheet1.CreateRow(rowNum).CreateCell(1);
+						NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 0, "  Machine: " + rdr["MachinesId"].ToString(), csMachine);
+						cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(1);
 						cell1.CellStyle = csMachine;
-						cell1 = sheet1.CreateRow(rowNum).CreateCell(2);
+						cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(2);
 						cell1.CellStyle = csMachine;
-						cell1 = sheet1.CreateRow(rowNum).CreateCell(3);
+						cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(3);
 						cell1.CellStyle = csMachine;
 
 						rowNum++;
@@ -1276,12 +1276,12 @@ namespace PRIDALIN.KeeperCare.Business
 
 						for (int i = 0; i < 10; i++)
 						{
-							cell1 = sheet1.CreateRow(rowNum).CreateCell(i);
+							cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(i);
 							cell1.CellStyle = csProduct;
 						}
 
-						NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 0, "     Part #: " + rdr["ProductsPartNum"].ToString(), csProduct);
-						NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 3, "Description: " + rdr["ProductsDescription"].ToString(), csProduct);
+						NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 0, "     Part #: " + rdr["ProductsPartNum"].ToString(), csProduct);
+						NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 3, "Description: " + rdr["ProductsDescription"].ToString(), csProduct);
 						rowNum++;
 
 
@@ -1317,32 +1317,32 @@ namespace PRIDALIN.KeeperCare.Business
 						@""",""" + string.Format(@"{0:C}", ExtPrice) +
 						@""",""""");
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(0);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(0);
 					cell1.SetCellValue(Convert.ToDouble(rdr["MachineBinsBin"]));
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(1);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(1);
 					cell1.SetCellValue(Convert.ToDouble(rdr["MachineBinsMinQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(2);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(2);
 					cell1.SetCellValue(Convert.ToDouble(rdr["MachineBinsMaxQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(3);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(3);
 					cell1.SetCellValue(Convert.ToDouble(rdr["MachineBinsCurrentQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(4);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(4);
 					cell1.SetCellValue(Convert.ToDouble(rdr["ProductsPackageQty"]));
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(5);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(5);
 					cell1.SetCellValue(ReorderQty);
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(6);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(6);
 					cell1.SetCellValue(ExtQty);
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(7);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(7);
 					cell1.SetCellValue(Convert.ToDouble(rdr["ProductsPrice"]));
 					cell1.CellStyle = csDataPrice;
 
-					cell1 = sheet1.CreateRow(rowNum).CreateCell(8);
+					cell1 = (NPOI.HSSF.UserModel.HSSFCell)NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1).CreateCell(8);
 					cell1.SetCellValue(ExtPrice);
 					cell1.CellStyle = csDataPrice;
 
-					NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(rowNum), 9, @"______", csMachine1);
+					NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(rowNum, sheet1), 9, @"______", csMachine1);
 
 					rowNum++;
 
@@ -1387,7 +1387,7 @@ namespace PRIDALIN.KeeperCare.Business
 			// shows "No data to report."
 			if (foundRows == false)
 			{
-				NPOI.HSSF.UserModel.Contrib.HSSFCellUtil.CreateCell(sheet1.CreateRow(5), 0, @"No data to report.");
+				NPOI.SS.Util.CellUtil.CreateCell(NPOI.SS.Util.CellUtil.GetRow(5, sheet1), 0, @"No data to report.");
 				emailBody.AppendLine(@"<tr><td colspan='9'><i>No data to report.</i></td></tr>");
 			}
 

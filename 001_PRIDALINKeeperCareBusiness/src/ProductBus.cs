@@ -6,7 +6,8 @@ using System.Linq;
 using System.Text;
 using NPOI.HPSF;
 using NPOI.HSSF.UserModel;
-using NPOI.HSSF.UserModel.Contrib;
+using NPOI.SS.UserModel;
+using NPOI.SS.Util;
 using System.Data.SqlClient;
 using System.Configuration;
 using PRIDALIN.KeeperCare.Domain;
@@ -150,41 +151,41 @@ namespace PRIDALIN.KeeperCare.Business
             SummaryInformation si = PropertySetFactory.CreateSummaryInformation();
             si.Subject = report;
             wb.SummaryInformation = si;
-            HSSFSheet worksheet = wb.CreateSheet("Sheet1");
+            HSSFSheet worksheet = (HSSFSheet)wb.CreateSheet("Sheet1");
             
             // set font style & bold;
-            HSSFFont fontBold = wb.CreateFont();
-            fontBold.Boldweight = HSSFFont.BOLDWEIGHT_BOLD;
-            HSSFCellStyle styleBold = wb.CreateCellStyle();
+            HSSFFont fontBold = (HSSFFont)wb.CreateFont();
+            fontBold.IsBold = true;
+            HSSFCellStyle styleBold = (HSSFCellStyle)wb.CreateCellStyle();
             styleBold.SetFont(fontBold);
-            HSSFCellStyle styleBoldRight = wb.CreateCellStyle();
+            HSSFCellStyle styleBoldRight = (HSSFCellStyle)wb.CreateCellStyle();
             styleBoldRight.SetFont(fontBold);
-            styleBoldRight.Alignment = HSSFCellStyle.ALIGN_RIGHT;
+            styleBoldRight.Alignment = HorizontalAlignment.Right;
             styleBoldRight.DataFormat = 8;
-            HSSFFont fontUnderline = wb.CreateFont();
-            fontUnderline.Underline = HSSFFont.U_SINGLE;
-            HSSFCellStyle styleUnderline = wb.CreateCellStyle();
+            HSSFFont fontUnderline = (HSSFFont)wb.CreateFont();
+            fontUnderline.Underline = FontUnderlineType.Single;
+            HSSFCellStyle styleUnderline = (HSSFCellStyle)wb.CreateCellStyle();
             styleUnderline.SetFont(fontUnderline);
             styleUnderline.WrapText = true;
 
             // custom cell style
-            HSSFCellStyle styleWrap = wb.CreateCellStyle();
+            HSSFCellStyle styleWrap = (HSSFCellStyle)wb.CreateCellStyle();
             styleWrap.WrapText = true;
 
             //custom cell data format style
-            HSSFCellStyle styleData = wb.CreateCellStyle();
+            HSSFCellStyle styleData = (HSSFCellStyle)wb.CreateCellStyle();
             styleData.DataFormat = 8;
 
             // sheet header
-            HSSFCellUtil.CreateCell(worksheet.CreateRow(0), 0, report, styleBold);
-            HSSFCellUtil.CreateCell(worksheet.CreateRow(2), 0, "Report dated: " + String.Format("{0:yyyy-MM-dd}", DateTime.Today));
-            HSSFCellUtil.CreateCell(worksheet.CreateRow(5), 0, "Part #", styleUnderline);
-            HSSFCellUtil.CreateCell(worksheet.CreateRow(5), 1, "Product", styleUnderline);
-            HSSFCellUtil.CreateCell(worksheet.CreateRow(5), 2, "Vendor", styleUnderline);
-            HSSFCellUtil.CreateCell(worksheet.CreateRow(5), 3, "Vendor Phone", styleUnderline);
-            HSSFCellUtil.CreateCell(worksheet.CreateRow(5), 4, "Price", styleUnderline);
-            HSSFCellUtil.CreateCell(worksheet.CreateRow(5), 5, "Current Qty", styleUnderline);
-            HSSFCellUtil.CreateCell(worksheet.CreateRow(5), 6, "Order Qty", styleUnderline);
+            CellUtil.CreateCell(CellUtil.GetRow(0, worksheet), 0, report, styleBold);
+            CellUtil.CreateCell(CellUtil.GetRow(2, worksheet), 0, "Report dated: " + String.Format("{0:yyyy-MM-dd}", DateTime.Today));
+            CellUtil.CreateCell(CellUtil.GetRow(5, worksheet), 0, "Part #", styleUnderline);
+            CellUtil.CreateCell(CellUtil.GetRow(5, worksheet), 1, "Product", styleUnderline);
+            CellUtil.CreateCell(CellUtil.GetRow(5, worksheet), 2, "Vendor", styleUnderline);
+            CellUtil.CreateCell(CellUtil.GetRow(5, worksheet), 3, "Vendor Phone", styleUnderline);
+            CellUtil.CreateCell(CellUtil.GetRow(5, worksheet), 4, "Price", styleUnderline);
+            CellUtil.CreateCell(CellUtil.GetRow(5, worksheet), 5, "Current Qty", styleUnderline);
+            CellUtil.CreateCell(CellUtil.GetRow(5, worksheet), 6, "Order Qty", styleUnderline);
             worksheet.PrintSetup.Landscape = true;
             worksheet.SetColumnWidth(0, 2048);
             worksheet.SetColumnWidth(1, 8192);
@@ -206,7 +207,7 @@ namespace PRIDALIN.KeeperCare.Business
             // when no products with low inventory, report that there is no data
             if (pridalinDataSetSingleton.PRIDALINDataSet.Products.Count == 0)
             {
-                HSSFCellUtil.CreateCell(worksheet.CreateRow(5), 0, "No data to report.");
+                CellUtil.CreateCell(CellUtil.GetRow(5, worksheet), 0, "No data to report.");
                 eml.AppendLine("<tr><td colspan='7'><i>No data to report.</i></td></tr>");
             }
             else
@@ -226,17 +227,17 @@ namespace PRIDALIN.KeeperCare.Business
                         "\"");
 
                     // populate worksheet
-                    HSSFCellUtil.CreateCell(worksheet.CreateRow(rowIndex), 0, row["ProductsPartNum"].ToString(), styleWrap);
-                    HSSFCellUtil.CreateCell(worksheet.CreateRow(rowIndex), 1, row["ProductsDescription"].ToString(), styleWrap);
-                    HSSFCellUtil.CreateCell(worksheet.CreateRow(rowIndex), 2, row["VendorsName"].ToString(), styleWrap);
-                    HSSFCellUtil.CreateCell(worksheet.CreateRow(rowIndex), 3, row["VendorsPhone"].ToString(), styleWrap);
+                    CellUtil.CreateCell(CellUtil.GetRow(rowIndex, worksheet), 0, row["ProductsPartNum"].ToString(), styleWrap);
+                    CellUtil.CreateCell(CellUtil.GetRow(rowIndex, worksheet), 1, row["ProductsDescription"].ToString(), styleWrap);
+                    CellUtil.CreateCell(CellUtil.GetRow(rowIndex, worksheet), 2, row["VendorsName"].ToString(), styleWrap);
+                    CellUtil.CreateCell(CellUtil.GetRow(rowIndex, worksheet), 3, row["VendorsPhone"].ToString(), styleWrap);
 
-                    HSSFCell cellData = worksheet.CreateRow(rowIndex).CreateCell(4);
+                    HSSFCell cellData = (HSSFCell)CellUtil.GetRow(rowIndex, worksheet).CreateCell(4);
                     cellData.SetCellValue(Convert.ToDouble(row["ProductsPrice"]));
                     cellData.CellStyle = styleData;
 
-                    HSSFCellUtil.CreateCell(worksheet.CreateRow(rowIndex), 5, row["ProductsCurrentQty"].ToString(), styleWrap);
-                    HSSFCellUtil.CreateCell(worksheet.CreateRow(rowIndex), 6, row["ProductsOrderQty"].ToString(), styleWrap);
+                    CellUtil.CreateCell(CellUtil.GetRow(rowIndex, worksheet), 5, row["ProductsCurrentQty"].ToString(), styleWrap);
+                    CellUtil.CreateCell(CellUtil.GetRow(rowIndex, worksheet), 6, row["ProductsOrderQty"].ToString(), styleWrap);
 
                     rowIndex += 1;
 

@@ -3,7 +3,8 @@ using System.Text;
 using PRIDALIN.KeeperCare.Domain;
 using System.IO;
 using NPOI.HSSF.UserModel;
-using NPOI.HSSF.UserModel.Contrib;
+using NPOI.SS.UserModel;
+using NPOI.SS.Util;
 using NPOI.HSSF.Util;
 using NPOI.HPSF;
 using NPOI.POIFS.FileSystem;
@@ -278,7 +279,7 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFSheet sheet = (HSSFSheet)wb.CreateSheet("Sheet1");
 
             HSSFFont boldFont = (HSSFFont)wb.CreateFont();
-            boldFont.Boldweight = HSSFFont.BOLDWEIGHT_BOLD;
+            boldFont.IsBold = true;
 
             HSSFCellStyle boldStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldStyle.SetFont(boldFont);
@@ -286,13 +287,13 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFCellStyle boldPriceStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldPriceStyle.SetFont(boldFont);
             // FOR FULL PRECISION (04/15/10)
-            boldPriceStyle.Alignment = HSSFCellStyle.ALIGN_RIGHT;
+            boldPriceStyle.Alignment = HorizontalAlignment.Right;
             // Detail prices and all totals use this same DataFormat index, and priceStyle sets it
             // too, so line values and totals display alike. A change must be made in both styles.
             boldPriceStyle.DataFormat = (short)8;
 
             HSSFFont headerFont = (HSSFFont)wb.CreateFont();
-            headerFont.Underline = HSSFFont.U_SINGLE;
+            headerFont.Underline = FontUnderlineType.Single;
 
             HSSFCellStyle headerStyle = (HSSFCellStyle)wb.CreateCellStyle();
             headerStyle.SetFont(headerFont);
@@ -306,16 +307,16 @@ namespace PRIDALIN.KeeperCare.Business
             priceStyle.DataFormat = (short)8;
 
             // Create a row and write some header info
-            HSSFCellUtil.CreateCell(sheet.CreateRow(0), 0, report, boldStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(2), 0, "Report period start: " + startDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(3), 0, "Report period end  : " + endDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "Machine", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 1, "Employee", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 2, "Card #", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 3, "Part #", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 4, "Product", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 5, "Price", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 6, "Transaction Date\\Time", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(0, sheet), 0, report, boldStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(2, sheet), 0, "Report period start: " + startDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(3, sheet), 0, "Report period end  : " + endDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "Machine", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 1, "Employee", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 2, "Card #", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 3, "Part #", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 4, "Product", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 5, "Price", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 6, "Transaction Date\\Time", headerStyle);
 
 
             sheet.PrintSetup.Landscape = true;
@@ -359,7 +360,7 @@ namespace PRIDALIN.KeeperCare.Business
             // line appears, and the CSV holds just its header line.
             if (pridalinDataSetSingleton.PRIDALINDataSet.Transactions.Count == 0)
             {
-                HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "No data to report.");
+                CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "No data to report.");
                 email.AppendLine("<tr><td colspan='7'><i>No data to report.</i></td></tr>");
             }
             else
@@ -402,8 +403,8 @@ namespace PRIDALIN.KeeperCare.Business
                         email.AppendLine(string.Format("<tr valign='top'><td>{0}</td><td>{1}</td><td>{2}</td><td>{3}</td><td align='right'><b>{4}</b></td><td align='right'><b>{5}</b></td><td align='right'>{6}</td></tr>",
                             "&nbsp;", "&nbsp;", "&nbsp;", "&nbsp;", "Total:", string.Format("{0:C}", subtotal), "&nbsp;"));
 
-                        HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, "Total:", boldPriceStyle);
-                        HSSFCell priceCell = (HSSFCell)sheet.CreateRow(report_line).CreateCell(5);
+                        CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, "Total:", boldPriceStyle);
+                        HSSFCell priceCell = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(5);
                         priceCell.SetCellValue(subtotal);
                         priceCell.CellStyle = boldPriceStyle;
 
@@ -429,16 +430,16 @@ namespace PRIDALIN.KeeperCare.Business
                     );
 
 
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 0, transaction["MachinesId"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 1, transaction["UsersName"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, transaction["CardsId"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 3, transaction["ProductsPartNum"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, transaction["ProductsDescription"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 0, transaction["MachinesId"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 1, transaction["UsersName"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, transaction["CardsId"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 3, transaction["ProductsPartNum"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, transaction["ProductsDescription"].ToString(), wrapStyle);
                     // INCREASED PRECISION (04/15/10)
-                    HSSFCell priceCell2 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(5);
+                    HSSFCell priceCell2 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(5);
                     priceCell2.SetCellValue(amount);
                     priceCell2.CellStyle = priceStyle;
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 6, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 6, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
 
                     report_line++;
 
@@ -475,14 +476,14 @@ namespace PRIDALIN.KeeperCare.Business
                     "&nbsp;", "&nbsp;", "&nbsp;", "&nbsp;", "Grand Total:", string.Format("{0:C}", gt), "&nbsp;"));
 
                 // PRINT SUBTOTAL
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, "Total:", boldPriceStyle);
-                HSSFCell priceCell3 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(5);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, "Total:", boldPriceStyle);
+                HSSFCell priceCell3 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(5);
                 priceCell3.SetCellValue(subtotal);
                 priceCell3.CellStyle = boldPriceStyle;
 
                 // The Grand Total goes one row below the last Total, at report_line + 1.
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line + 1), 4, "Grand Total:", boldPriceStyle);
-                priceCell3 = (HSSFCell)sheet.CreateRow(report_line + 1).CreateCell(5);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line + 1, sheet), 4, "Grand Total:", boldPriceStyle);
+                priceCell3 = (HSSFCell)CellUtil.GetRow(report_line + 1, sheet).CreateCell(5);
                 priceCell3.SetCellValue(gt);
                 priceCell3.CellStyle = boldPriceStyle;
 
@@ -566,7 +567,7 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFSheet sheet = (HSSFSheet)wb.CreateSheet("Sheet1");
 
             HSSFFont boldFont = (HSSFFont)wb.CreateFont();
-            boldFont.Boldweight = HSSFFont.BOLDWEIGHT_BOLD;
+            boldFont.IsBold = true;
 
             HSSFCellStyle boldStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldStyle.SetFont(boldFont);
@@ -574,11 +575,11 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFCellStyle boldPriceStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldPriceStyle.SetFont(boldFont);
             // FOR FULL PRECISION (04/15/10)
-            boldPriceStyle.Alignment = HSSFCellStyle.ALIGN_RIGHT;
+            boldPriceStyle.Alignment = HorizontalAlignment.Right;
             boldPriceStyle.DataFormat = (short)8;
 
             HSSFFont headerFont = (HSSFFont)wb.CreateFont();
-            headerFont.Underline = HSSFFont.U_SINGLE;
+            headerFont.Underline = FontUnderlineType.Single;
 
             HSSFCellStyle headerStyle = (HSSFCellStyle)wb.CreateCellStyle();
             headerStyle.SetFont(headerFont);
@@ -592,18 +593,18 @@ namespace PRIDALIN.KeeperCare.Business
             priceStyle.DataFormat = (short)8;
 
             // Create a row and write some header info
-            HSSFCellUtil.CreateCell(sheet.CreateRow(0), 0, report, boldStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(2), 0, "Report period start: " + startDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(3), 0, "Report period end  : " + endDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "Machine", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 1, "Bin", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 2, "Employee", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 3, "Part #", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 4, "Product", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 5, "Vendor", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 6, "PKG QTY", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 7, "Ext. Price", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 8, "Transaction Date\\Time", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(0, sheet), 0, report, boldStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(2, sheet), 0, "Report period start: " + startDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(3, sheet), 0, "Report period end  : " + endDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "Machine", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 1, "Bin", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 2, "Employee", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 3, "Part #", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 4, "Product", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 5, "Vendor", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 6, "PKG QTY", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 7, "Ext. Price", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 8, "Transaction Date\\Time", headerStyle);
 
 
             sheet.PrintSetup.Landscape = true;
@@ -640,7 +641,7 @@ namespace PRIDALIN.KeeperCare.Business
 
             if (pridalinDataSetSingleton.PRIDALINDataSet.Transactions.Count == 0)
             {
-                HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "No data to report.");
+                CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "No data to report.");
                 email.AppendLine("<tr><td colspan='7'><i>No data to report.</i></td></tr>");
             }
             else
@@ -666,8 +667,8 @@ namespace PRIDALIN.KeeperCare.Business
                         email.AppendLine(string.Format("<tr valign='top'><td>{0}</td><td align='right'>{1}</td><td>{2}</td><td>{3}</td><td>{4}</td><td>{5}</td><td align='right'><b>{6}</b></td><td align='right'><b>{7}</b></td><td align='right'>{8}</td></tr>",
                             "&nbsp;", "&nbsp;", "&nbsp;", "&nbsp;", "&nbsp;", "&nbsp;", "Total:", string.Format("{0:C}", subtotal), "&nbsp;"));
 
-                        HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 6, "Total:", boldPriceStyle);
-                        HSSFCell priceCell = (HSSFCell)sheet.CreateRow(report_line).CreateCell(7);
+                        CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 6, "Total:", boldPriceStyle);
+                        HSSFCell priceCell = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(7);
                         priceCell.SetCellValue(subtotal);
                         priceCell.CellStyle = boldPriceStyle;
 
@@ -691,18 +692,18 @@ namespace PRIDALIN.KeeperCare.Business
                     );
 
 
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 0, transaction["MachinesId"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 1, transaction["Bin"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, transaction["UsersName"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 3, transaction["ProductsPartNum"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, transaction["ProductsDescription"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 5, transaction["Vendor"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 6, transaction["ProductsPackageQty"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 0, transaction["MachinesId"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 1, transaction["Bin"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, transaction["UsersName"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 3, transaction["ProductsPartNum"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, transaction["ProductsDescription"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 5, transaction["Vendor"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 6, transaction["ProductsPackageQty"].ToString(), wrapStyle);
                     // INCREASED PRECISION (04/15/10)
-                    HSSFCell priceCell2 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(7);
+                    HSSFCell priceCell2 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(7);
                     priceCell2.SetCellValue(amount);
                     priceCell2.CellStyle = priceStyle;
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 8, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 8, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
 
                     report_line++;
 
@@ -731,13 +732,13 @@ namespace PRIDALIN.KeeperCare.Business
                     "&nbsp;", "&nbsp;", "&nbsp;", "&nbsp;", "&nbsp;", "&nbsp;", "Grand Total:", string.Format("{0:C}", gt), "&nbsp;"));
 
                 // PRINT SUBTOTAL
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 6, "Total:", boldPriceStyle);
-                HSSFCell priceCell3 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(7);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 6, "Total:", boldPriceStyle);
+                HSSFCell priceCell3 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(7);
                 priceCell3.SetCellValue(subtotal);
                 priceCell3.CellStyle = boldPriceStyle;
 
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line + 1), 6, "Grand Total:", boldPriceStyle);
-                priceCell3 = (HSSFCell)sheet.CreateRow(report_line + 1).CreateCell(7);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line + 1, sheet), 6, "Grand Total:", boldPriceStyle);
+                priceCell3 = (HSSFCell)CellUtil.GetRow(report_line + 1, sheet).CreateCell(7);
                 priceCell3.SetCellValue(gt);
                 priceCell3.CellStyle = boldPriceStyle;
 
@@ -816,7 +817,7 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFSheet sheet = (HSSFSheet)wb.CreateSheet("Sheet1");
 
             HSSFFont boldFont = (HSSFFont)wb.CreateFont();
-            boldFont.Boldweight = HSSFFont.BOLDWEIGHT_BOLD;
+            boldFont.IsBold = true;
 
             HSSFCellStyle boldStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldStyle.SetFont(boldFont);
@@ -824,11 +825,11 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFCellStyle boldPriceStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldPriceStyle.SetFont(boldFont);
             // FOR FULL PRECISION (04/15/10)
-            boldPriceStyle.Alignment = HSSFCellStyle.ALIGN_RIGHT;
+            boldPriceStyle.Alignment = HorizontalAlignment.Right;
             boldPriceStyle.DataFormat = (short)8;
 
             HSSFFont headerFont = (HSSFFont)wb.CreateFont();
-            headerFont.Underline = HSSFFont.U_SINGLE;
+            headerFont.Underline = FontUnderlineType.Single;
 
             HSSFCellStyle headerStyle = (HSSFCellStyle)wb.CreateCellStyle();
             headerStyle.SetFont(headerFont);
@@ -842,14 +843,14 @@ namespace PRIDALIN.KeeperCare.Business
             priceStyle.DataFormat = (short)8;
 
             // Create a row and write some header info
-            HSSFCellUtil.CreateCell(sheet.CreateRow(0), 0, report, boldStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(2), 0, "Report period start: " + startDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(3), 0, "Report period end  : " + endDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "Part #", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 1, "Product", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 2, "Qty per Unit", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 3, "Price", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 4, "Transaction Date\\Time", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(0, sheet), 0, report, boldStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(2, sheet), 0, "Report period start: " + startDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(3, sheet), 0, "Report period end  : " + endDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "Part #", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 1, "Product", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 2, "Qty per Unit", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 3, "Price", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 4, "Transaction Date\\Time", headerStyle);
 
 
             sheet.PrintSetup.Landscape = true;
@@ -874,7 +875,7 @@ namespace PRIDALIN.KeeperCare.Business
 
             if (pridalinDataSetSingleton.PRIDALINDataSet.Transactions.Count == 0)
             {
-                HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "No data to report.");
+                CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "No data to report.");
                 email.AppendLine("<tr><td colspan='4'><i>No data to report.</i></td></tr>");
             }
             else
@@ -910,16 +911,16 @@ namespace PRIDALIN.KeeperCare.Business
                         email.AppendLine(string.Format("<tr valign='top'><td>{0}</td><td align='right'><b>{1}</b></td><td align='right'><b>{2}</b></td><td align='right'><b>{3}</b></td><td align='right'><b>Count: {4}</b></td></tr>",
                             "&nbsp;", "Total:", subQty, string.Format("{0:C}", subtotal), count));
 
-                        HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 1, "Total:", boldPriceStyle);
-                        HSSFCell priceCell = (HSSFCell)sheet.CreateRow(report_line).CreateCell(2);
+                        CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 1, "Total:", boldPriceStyle);
+                        HSSFCell priceCell = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(2);
                         priceCell.SetCellValue(subQty);
                         // The unit total uses boldStyle, not boldPriceStyle, so it is shown as a
                         // plain number and not as a price.
                         priceCell.CellStyle = boldStyle;
-                        priceCell = (HSSFCell)sheet.CreateRow(report_line).CreateCell(3);
+                        priceCell = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(3);
                         priceCell.SetCellValue(subtotal);
                         priceCell.CellStyle = boldPriceStyle;
-                        HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, "Count: " + count.ToString(), boldPriceStyle);
+                        CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, "Count: " + count.ToString(), boldPriceStyle);
 
                         report_line++;
 
@@ -948,17 +949,17 @@ namespace PRIDALIN.KeeperCare.Business
                     );
 
 
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 0, transaction["ProductsPartNum"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 1, transaction["ProductsDescription"].ToString(), wrapStyle);
-                    HSSFCell priceCell2 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(2);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 0, transaction["ProductsPartNum"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 1, transaction["ProductsDescription"].ToString(), wrapStyle);
+                    HSSFCell priceCell2 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(2);
                     // The units cell holds ProductsPackageQty × Quantity as a number. Example: 4 ×
                     // 3 gives 12.
                     priceCell2.SetCellValue((Convert.ToInt32(transaction["ProductsPackageQty"]) * Convert.ToInt32(transaction["Quantity"])));
                     // INCREASED PRECISION (04/15/10)
-                    priceCell2 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(3);
+                    priceCell2 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(3);
                     priceCell2.SetCellValue(amount);
                     priceCell2.CellStyle = priceStyle;
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
 
                     report_line++;
 
@@ -990,20 +991,20 @@ namespace PRIDALIN.KeeperCare.Business
                     "&nbsp;", "Grand Total:", string.Format("{0:C}", gt), grsQty));
 
                 // PRINT SUBTOTAL
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 1, "Total:", boldPriceStyle);
-                HSSFCell priceCell3 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(2);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 1, "Total:", boldPriceStyle);
+                HSSFCell priceCell3 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(2);
                 priceCell3.SetCellValue(subQty);
                 priceCell3.CellStyle = boldStyle;
-                priceCell3 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(3);
+                priceCell3 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(3);
                 priceCell3.SetCellValue(subtotal);
                 priceCell3.CellStyle = boldPriceStyle;
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, "Count: " + count.ToString(), boldPriceStyle);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, "Count: " + count.ToString(), boldPriceStyle);
 
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line + 1), 1, "Grand Total:", boldPriceStyle);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line + 1, sheet), 1, "Grand Total:", boldPriceStyle);
                 // Column 2 of the Grand Total row gets an empty bold cell in place of a unit
                 // total.
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line + 1), 2, "", boldPriceStyle);
-                priceCell3 = (HSSFCell)sheet.CreateRow(report_line + 1).CreateCell(3);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line + 1, sheet), 2, "", boldPriceStyle);
+                priceCell3 = (HSSFCell)CellUtil.GetRow(report_line + 1, sheet).CreateCell(3);
                 priceCell3.SetCellValue(gt);
                 priceCell3.CellStyle = boldPriceStyle;
 
@@ -1078,7 +1079,7 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFSheet sheet = (HSSFSheet)wb.CreateSheet("Sheet1");
 
             HSSFFont boldFont = (HSSFFont)wb.CreateFont();
-            boldFont.Boldweight = HSSFFont.BOLDWEIGHT_BOLD;
+            boldFont.IsBold = true;
 
             HSSFCellStyle boldStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldStyle.SetFont(boldFont);
@@ -1086,11 +1087,11 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFCellStyle boldPriceStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldPriceStyle.SetFont(boldFont);
             // FOR FULL PRECISION (04/15/10)
-            boldPriceStyle.Alignment = HSSFCellStyle.ALIGN_RIGHT;
+            boldPriceStyle.Alignment = HorizontalAlignment.Right;
             boldPriceStyle.DataFormat = (short)8;
 
             HSSFFont headerFont = (HSSFFont)wb.CreateFont();
-            headerFont.Underline = HSSFFont.U_SINGLE;
+            headerFont.Underline = FontUnderlineType.Single;
 
             HSSFCellStyle headerStyle = (HSSFCellStyle)wb.CreateCellStyle();
             headerStyle.SetFont(headerFont);
@@ -1104,14 +1105,14 @@ namespace PRIDALIN.KeeperCare.Business
             priceStyle.DataFormat = (short)8;
 
             // Create a row and write some header info
-            HSSFCellUtil.CreateCell(sheet.CreateRow(0), 0, report, boldStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(2), 0, "Report period start: " + startDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(3), 0, "Report period end  : " + endDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "Employee", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 1, "Part #", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 2, "Product", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 3, "Price", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 4, "Transaction Date\\Time", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(0, sheet), 0, report, boldStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(2, sheet), 0, "Report period start: " + startDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(3, sheet), 0, "Report period end  : " + endDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "Employee", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 1, "Part #", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 2, "Product", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 3, "Price", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 4, "Transaction Date\\Time", headerStyle);
 
 
             sheet.PrintSetup.Landscape = true;
@@ -1144,7 +1145,7 @@ namespace PRIDALIN.KeeperCare.Business
 
             if (pridalinDataSetSingleton.PRIDALINDataSet.Transactions.Count == 0)
             {
-                HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "No data to report.");
+                CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "No data to report.");
                 email.AppendLine("<tr><td colspan='5'><i>No data to report.</i></td></tr>");
             }
             else
@@ -1169,8 +1170,8 @@ namespace PRIDALIN.KeeperCare.Business
                         email.AppendLine(string.Format("<tr valign='top'><td>{0}</td><td>{1}</td><td align='right'><b>{2}</b></td><td align='right'><b>{3}</b></td><td align='right'>{4}</td></tr>",
                             "&nbsp;", "&nbsp;", "Total:", string.Format("{0:C}", subtotal), "&nbsp;"));
 
-                        HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, "Total:", boldPriceStyle);
-                        HSSFCell priceCell = (HSSFCell)sheet.CreateRow(report_line).CreateCell(3);
+                        CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, "Total:", boldPriceStyle);
+                        HSSFCell priceCell = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(3);
                         priceCell.SetCellValue(subtotal);
                         priceCell.CellStyle = boldPriceStyle;
 
@@ -1191,14 +1192,14 @@ namespace PRIDALIN.KeeperCare.Business
                     );
 
 
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 0, transaction["UsersName"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 1, transaction["ProductsPartNum"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, transaction["ProductsDescription"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 0, transaction["UsersName"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 1, transaction["ProductsPartNum"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, transaction["ProductsDescription"].ToString(), wrapStyle);
                     // INCREASED PRECISION (04/15/10)
-                    HSSFCell priceCell2 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(3);
+                    HSSFCell priceCell2 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(3);
                     priceCell2.SetCellValue(amount);
                     priceCell2.CellStyle = priceStyle;
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
 
                     report_line++;
 
@@ -1227,13 +1228,13 @@ namespace PRIDALIN.KeeperCare.Business
                     "&nbsp;", "&nbsp;", "Grand Total:", string.Format("{0:C}", gt), "&nbsp;"));
 
                 // PRINT SUBTOTAL
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, "Total:", boldPriceStyle);
-                HSSFCell priceCell3 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(3);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, "Total:", boldPriceStyle);
+                HSSFCell priceCell3 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(3);
                 priceCell3.SetCellValue(subtotal);
                 priceCell3.CellStyle = boldPriceStyle;
 
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line + 1), 2, "Grand Total:", boldPriceStyle);
-                priceCell3 = (HSSFCell)sheet.CreateRow(report_line + 1).CreateCell(3);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line + 1, sheet), 2, "Grand Total:", boldPriceStyle);
+                priceCell3 = (HSSFCell)CellUtil.GetRow(report_line + 1, sheet).CreateCell(3);
                 priceCell3.SetCellValue(gt);
                 priceCell3.CellStyle = boldPriceStyle;
 
@@ -1308,7 +1309,7 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFSheet sheet = (HSSFSheet)wb.CreateSheet("Sheet1");
 
             HSSFFont boldFont = (HSSFFont)wb.CreateFont();
-            boldFont.Boldweight = HSSFFont.BOLDWEIGHT_BOLD;
+            boldFont.IsBold = true;
 
             HSSFCellStyle boldStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldStyle.SetFont(boldFont);
@@ -1316,11 +1317,11 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFCellStyle boldPriceStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldPriceStyle.SetFont(boldFont);
             // FOR FULL PRECISION (04/15/10)
-            boldPriceStyle.Alignment = HSSFCellStyle.ALIGN_RIGHT;
+            boldPriceStyle.Alignment = HorizontalAlignment.Right;
             boldPriceStyle.DataFormat = (short)8;
 
             HSSFFont headerFont = (HSSFFont)wb.CreateFont();
-            headerFont.Underline = HSSFFont.U_SINGLE;
+            headerFont.Underline = FontUnderlineType.Single;
 
             HSSFCellStyle headerStyle = (HSSFCellStyle)wb.CreateCellStyle();
             headerStyle.SetFont(headerFont);
@@ -1334,15 +1335,15 @@ namespace PRIDALIN.KeeperCare.Business
             priceStyle.DataFormat = (short)8;
 
             // Create a row and write some header info
-            HSSFCellUtil.CreateCell(sheet.CreateRow(0), 0, report, boldStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(2), 0, "Report period start: " + startDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(3), 0, "Report period end  : " + endDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "Department", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 1, "Employee", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 2, "Part #", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 3, "Product", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 4, "Price", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 5, "Transaction Date\\Time", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(0, sheet), 0, report, boldStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(2, sheet), 0, "Report period start: " + startDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(3, sheet), 0, "Report period end  : " + endDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "Department", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 1, "Employee", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 2, "Part #", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 3, "Product", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 4, "Price", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 5, "Transaction Date\\Time", headerStyle);
 
 
             sheet.PrintSetup.Landscape = true;
@@ -1376,7 +1377,7 @@ namespace PRIDALIN.KeeperCare.Business
 
             if (pridalinDataSetSingleton.PRIDALINDataSet.Transactions.Count == 0)
             {
-                HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "No data to report.");
+                CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "No data to report.");
                 email.AppendLine("<tr><td colspan='6'><i>No data to report.</i></td></tr>");
             }
             else
@@ -1403,8 +1404,8 @@ namespace PRIDALIN.KeeperCare.Business
 
                         // Department totals sit in sheet column 3 for the label and column 4 for
                         // the value.
-                        HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 3, "Total:", boldPriceStyle);
-                        HSSFCell priceCell = (HSSFCell)sheet.CreateRow(report_line).CreateCell(4);
+                        CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 3, "Total:", boldPriceStyle);
+                        HSSFCell priceCell = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(4);
                         priceCell.SetCellValue(subtotal);
                         priceCell.CellStyle = boldPriceStyle;
 
@@ -1427,15 +1428,15 @@ namespace PRIDALIN.KeeperCare.Business
                     );
 
 
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 0, transaction["AttributeValuesDeptNo"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 1, transaction["UsersName"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, transaction["ProductsPartNum"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 3, transaction["ProductsDescription"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 0, transaction["AttributeValuesDeptNo"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 1, transaction["UsersName"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, transaction["ProductsPartNum"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 3, transaction["ProductsDescription"].ToString(), wrapStyle);
                     // INCREASED PRECISION (04/15/10)
-                    HSSFCell priceCell2 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(4);
+                    HSSFCell priceCell2 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(4);
                     priceCell2.SetCellValue(amount);
                     priceCell2.CellStyle = priceStyle;
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 5, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 5, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
 
                     report_line++;
 
@@ -1464,13 +1465,13 @@ namespace PRIDALIN.KeeperCare.Business
                     "&nbsp;", "&nbsp;", "&nbsp;", "Grand Total:", string.Format("{0:C}", gt), "&nbsp;"));
 
                 // PRINT SUBTOTAL
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 3, "Total:", boldPriceStyle);
-                HSSFCell priceCell3 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(4);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 3, "Total:", boldPriceStyle);
+                HSSFCell priceCell3 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(4);
                 priceCell3.SetCellValue(subtotal);
                 priceCell3.CellStyle = boldPriceStyle;
 
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line + 1), 3, "Grand Total:", boldPriceStyle);
-                priceCell3 = (HSSFCell)sheet.CreateRow(report_line + 1).CreateCell(4);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line + 1, sheet), 3, "Grand Total:", boldPriceStyle);
+                priceCell3 = (HSSFCell)CellUtil.GetRow(report_line + 1, sheet).CreateCell(4);
                 priceCell3.SetCellValue(gt);
                 priceCell3.CellStyle = boldPriceStyle;
 
@@ -1544,7 +1545,7 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFSheet sheet = (HSSFSheet)wb.CreateSheet("Sheet1");
 
             HSSFFont boldFont = (HSSFFont)wb.CreateFont();
-            boldFont.Boldweight = HSSFFont.BOLDWEIGHT_BOLD;
+            boldFont.IsBold = true;
 
             HSSFCellStyle boldStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldStyle.SetFont(boldFont);
@@ -1552,11 +1553,11 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFCellStyle boldPriceStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldPriceStyle.SetFont(boldFont);
             // FOR FULL PRECISION (04/15/10)
-            boldPriceStyle.Alignment = HSSFCellStyle.ALIGN_RIGHT;
+            boldPriceStyle.Alignment = HorizontalAlignment.Right;
             boldPriceStyle.DataFormat = (short)8;
 
             HSSFFont headerFont = (HSSFFont)wb.CreateFont();
-            headerFont.Underline = HSSFFont.U_SINGLE;
+            headerFont.Underline = FontUnderlineType.Single;
 
             HSSFCellStyle headerStyle = (HSSFCellStyle)wb.CreateCellStyle();
             headerStyle.SetFont(headerFont);
@@ -1570,17 +1571,17 @@ namespace PRIDALIN.KeeperCare.Business
             priceStyle.DataFormat = (short)8;
 
             // Create a row and write some header info
-            HSSFCellUtil.CreateCell(sheet.CreateRow(0), 0, report, boldStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(2), 0, "Report period start: " + startDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(3), 0, "Report period end  : " + endDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "Job", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 1, "Machine", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 2, "Employee", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 3, "Part #", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 4, "Product", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 5, "Pkg_Qty", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 6, "Price", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 7, "Transaction Date\\Time", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(0, sheet), 0, report, boldStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(2, sheet), 0, "Report period start: " + startDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(3, sheet), 0, "Report period end  : " + endDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "Job", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 1, "Machine", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 2, "Employee", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 3, "Part #", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 4, "Product", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 5, "Pkg_Qty", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 6, "Price", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 7, "Transaction Date\\Time", headerStyle);
 
 
             sheet.PrintSetup.Landscape = true;
@@ -1616,7 +1617,7 @@ namespace PRIDALIN.KeeperCare.Business
 
             if (pridalinDataSetSingleton.PRIDALINDataSet.Transactions.Count == 0)
             {
-                HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "No data to report.");
+                CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "No data to report.");
                 email.AppendLine("<tr><td colspan='7'><i>No data to report.</i></td></tr>");
             }
             else
@@ -1644,8 +1645,8 @@ namespace PRIDALIN.KeeperCare.Business
                         email.AppendLine(string.Format("<tr valign='top'><td>{0}</td><td>{1}</td><td>{2}</td><td>{3}</td><td>{4}</td><td>{5}</td><td align='right'><b>{6}</b></td><td align='right'><b>{7}</b></td> <td align='right'><b>{8}</b></td></tr>",
                              "&nbsp", "&nbsp", "&nbsp", "&nbsp", "&nbsp", "&nbsp", "Total:", string.Format("{0:C}", subtotal), "&nbsp"));
 
-                        HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 5, "Total:", boldPriceStyle);
-                        HSSFCell priceCell = (HSSFCell)sheet.CreateRow(report_line).CreateCell(6);
+                        CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 5, "Total:", boldPriceStyle);
+                        HSSFCell priceCell = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(6);
                         priceCell.SetCellValue(subtotal);
                         priceCell.CellStyle = boldPriceStyle;
 
@@ -1669,21 +1670,21 @@ namespace PRIDALIN.KeeperCare.Business
                     );
 
 
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 0, transaction["Job"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 1, transaction["MachinesId"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, transaction["UsersName"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 3, transaction["ProductsPartNum"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, transaction["ProductsDescription"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 5, transaction["ProductsPackageQty"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 0, transaction["Job"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 1, transaction["MachinesId"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, transaction["UsersName"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 3, transaction["ProductsPartNum"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, transaction["ProductsDescription"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 5, transaction["ProductsPackageQty"].ToString(), wrapStyle);
                     // Column 5 ends up holding qty_per_unit as a numeric cell.
-                    HSSFCell priceCell2 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(5);
+                    HSSFCell priceCell2 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(5);
                     priceCell2.SetCellValue(qty_per_unit);
                     priceCell2.CellStyle = wrapStyle;
                     // INCREASED PRECISION (04/15/10)
-                    priceCell2 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(6);
+                    priceCell2 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(6);
                     priceCell2.SetCellValue(amount);
                     priceCell2.CellStyle = priceStyle;
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 7, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 7, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
 
                     report_line++;
 
@@ -1714,13 +1715,13 @@ namespace PRIDALIN.KeeperCare.Business
                     "&nbsp", "&nbsp", "&nbsp", "&nbsp", "&nbsp", "Grand Total:", string.Format("{0:C}", gt), "&nbsp"));
 
                 // PRINT SUBTOTAL
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 5, "Total:", boldPriceStyle);
-                HSSFCell priceCell3 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(6);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 5, "Total:", boldPriceStyle);
+                HSSFCell priceCell3 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(6);
                 priceCell3.SetCellValue(subtotal);
                 priceCell3.CellStyle = boldPriceStyle;
 
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line + 1), 5, "Grand Total:", boldPriceStyle);
-                priceCell3 = (HSSFCell)sheet.CreateRow(report_line + 1).CreateCell(6);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line + 1, sheet), 5, "Grand Total:", boldPriceStyle);
+                priceCell3 = (HSSFCell)CellUtil.GetRow(report_line + 1, sheet).CreateCell(6);
                 priceCell3.SetCellValue(gt);
                 priceCell3.CellStyle = boldPriceStyle;
 
@@ -1792,7 +1793,7 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFSheet sheet = (HSSFSheet)wb.CreateSheet("Sheet1");
 
             HSSFFont boldFont = (HSSFFont)wb.CreateFont();
-            boldFont.Boldweight = HSSFFont.BOLDWEIGHT_BOLD;
+            boldFont.IsBold = true;
 
             HSSFCellStyle boldStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldStyle.SetFont(boldFont);
@@ -1800,11 +1801,11 @@ namespace PRIDALIN.KeeperCare.Business
             HSSFCellStyle boldPriceStyle = (HSSFCellStyle)wb.CreateCellStyle();
             boldPriceStyle.SetFont(boldFont);
             // FOR FULL PRECISION (04/15/10)
-            boldPriceStyle.Alignment = HSSFCellStyle.ALIGN_RIGHT;
+            boldPriceStyle.Alignment = HorizontalAlignment.Right;
             boldPriceStyle.DataFormat = (short)8;
 
             HSSFFont headerFont = (HSSFFont)wb.CreateFont();
-            headerFont.Underline = HSSFFont.U_SINGLE;
+            headerFont.Underline = FontUnderlineType.Single;
 
             HSSFCellStyle headerStyle = (HSSFCellStyle)wb.CreateCellStyle();
             headerStyle.SetFont(headerFont);
@@ -1818,14 +1819,14 @@ namespace PRIDALIN.KeeperCare.Business
             priceStyle.DataFormat = (short)8;
 
             // Create a row and write some header info
-            HSSFCellUtil.CreateCell(sheet.CreateRow(0), 0, report, boldStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(2), 0, "Report period start: " + startDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(3), 0, "Report period end  : " + endDate.ToShortDateString());
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "Vendor", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 1, "Part #", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 2, "Product", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 3, "Price", headerStyle);
-            HSSFCellUtil.CreateCell(sheet.CreateRow(5), 4, "Transaction Date\\Time", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(0, sheet), 0, report, boldStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(2, sheet), 0, "Report period start: " + startDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(3, sheet), 0, "Report period end  : " + endDate.ToShortDateString());
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "Vendor", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 1, "Part #", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 2, "Product", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 3, "Price", headerStyle);
+            CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 4, "Transaction Date\\Time", headerStyle);
 
 
             sheet.PrintSetup.Landscape = true;
@@ -1850,7 +1851,7 @@ namespace PRIDALIN.KeeperCare.Business
 
             if (pridalinDataSetSingleton.PRIDALINDataSet.Transactions.Count == 0)
             {
-                HSSFCellUtil.CreateCell(sheet.CreateRow(5), 0, "No data to report.");
+                CellUtil.CreateCell(CellUtil.GetRow(5, sheet), 0, "No data to report.");
                 email.AppendLine("<tr><td colspan='5'><i>No data to report.</i></td></tr>");
             }
             else
@@ -1875,8 +1876,8 @@ namespace PRIDALIN.KeeperCare.Business
                         email.AppendLine(string.Format("<tr valign='top'><td>{0}</td><td>{1}</td><td align='right'><b>{2}</b></td><td align='right'><b>{3}</b></td><td align='right'>{4}</td></tr>",
                             "&nbsp", "&nbsp", "Total:", string.Format("{0:C}", subtotal), "&nbsp"));
 
-                        HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, "Total:", boldPriceStyle);
-                        HSSFCell priceCell = (HSSFCell)sheet.CreateRow(report_line).CreateCell(3);
+                        CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, "Total:", boldPriceStyle);
+                        HSSFCell priceCell = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(3);
                         priceCell.SetCellValue(subtotal);
                         priceCell.CellStyle = boldPriceStyle;
 
@@ -1898,14 +1899,14 @@ namespace PRIDALIN.KeeperCare.Business
                     );
 
 
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 0, transaction["VendorsName"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 1, transaction["ProductsPartNum"].ToString(), wrapStyle);
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, transaction["ProductsDescription"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 0, transaction["VendorsName"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 1, transaction["ProductsPartNum"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, transaction["ProductsDescription"].ToString(), wrapStyle);
                     // INCREASED PRECISION (04/15/10)
-                    HSSFCell priceCell2 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(3);
+                    HSSFCell priceCell2 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(3);
                     priceCell2.SetCellValue(amount);
                     priceCell2.CellStyle = priceStyle;
-                    HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 4, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
+                    CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 4, transaction["TransactionsTransactionDT"].ToString(), wrapStyle);
 
                     report_line++;
 
@@ -1934,13 +1935,13 @@ namespace PRIDALIN.KeeperCare.Business
                     "&nbsp", "&nbsp", "Grand Total:", string.Format("{0:C}", gt), "&nbsp"));
 
                 // PRINT SUBTOTAL
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line), 2, "Total:", boldPriceStyle);
-                HSSFCell priceCell3 = (HSSFCell)sheet.CreateRow(report_line).CreateCell(3);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line, sheet), 2, "Total:", boldPriceStyle);
+                HSSFCell priceCell3 = (HSSFCell)CellUtil.GetRow(report_line, sheet).CreateCell(3);
                 priceCell3.SetCellValue(subtotal);
                 priceCell3.CellStyle = boldPriceStyle;
 
-                HSSFCellUtil.CreateCell(sheet.CreateRow(report_line + 1), 2, "Grand Total:", boldPriceStyle);
-                priceCell3 = (HSSFCell)sheet.CreateRow(report_line + 1).CreateCell(3);
+                CellUtil.CreateCell(CellUtil.GetRow(report_line + 1, sheet), 2, "Grand Total:", boldPriceStyle);
+                priceCell3 = (HSSFCell)CellUtil.GetRow(report_line + 1, sheet).CreateCell(3);
                 priceCell3.SetCellValue(gt);
                 priceCell3.CellStyle = boldPriceStyle;
 
