@@ -17,6 +17,25 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' The connection strings come from the program's config, under the names
+        ''' PRIDALIN.KeeperCare.Domain.My.MySettings.&lt;setting&gt; that the rest of the code reads.
+        ''' Mono's settings provider does not look there for connection-string settings, so the
+        ''' entry is read here first; the default value serves when the config has none.
+        ''' </summary>
+        Default Public Overrides Property Item(ByVal propertyName As String) As Object
+            Get
+                Dim entry = Global.System.Configuration.ConfigurationManager.ConnectionStrings(GetType(MySettings).FullName & "." & propertyName)
+                If entry IsNot Nothing Then
+                    Return entry.ConnectionString
+                End If
+                Return MyBase.Item(propertyName)
+            End Get
+            Set(ByVal value As Object)
+                MyBase.Item(propertyName) = value
+            End Set
+        End Property
+
         <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString), _
