@@ -24,7 +24,7 @@ Partial Class frmUsgByMachineExtViewer
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmUsgByMachineExtViewer))
         Me.CrystalReportViewer = New CrystalDecisions.Windows.Forms.CrystalReportViewer
-        Me.UsageByMachineExt = New PRIDALIN.KeeperCare.UI.Windows.rptUsageByMachineExtExt
+        Me.UsageByMachineExt = New PRIDALIN.KeeperCare.UI.Windows.rptUsageByMachineExt
         Me.SuspendLayout()
         '
         'CrystalReportViewer
@@ -52,5 +52,5 @@ Partial Class frmUsgByMachineExtViewer
 
     End Sub
     Friend WithEvents CrystalReportViewer As CrystalDecisions.Windows.Forms.CrystalReportViewer
-    Friend WithEvents UsageByMachineExt As PRIDALIN.KeeperCare.UI.Windows.rptUsageByMachineExtExt
+    Friend WithEvents UsageByMachineExt As PRIDALIN.KeeperCare.UI.Windows.rptUsageByMachineExt
 End Class
