@@ -114,6 +114,7 @@ namespace CrystalDecisions.Windows.Forms
             ReadOnly = true,
             AllowUserToAddRows = false,
             AllowUserToDeleteRows = false,
+            BackgroundColor = System.Drawing.SystemColors.Window,
             AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells,
         };
         private object reportSource;
