@@ -48,8 +48,10 @@ namespace PRIDALIN.KeeperCare.Examples
 
             if (!Answer("IsCardValid " + card, new CardBus().IsCardValid(ip, card))) return 1;
             if (!Answer("IsPINValid", new CardBus().IsPINValid(card, pin))) return 1;
+            // Only a machine that checks its jobs refuses an unknown one; nothing here makes jobs,
+            // AddJob below adds a job the first time a vend names it.
             string[] levels = job.Split('>');
-            if (!Answer("IsJobValid", new JobBus().IsJobValid(levels.Length, levels[0], levels.ElementAtOrDefault(1), levels.ElementAtOrDefault(2)))) return 1;
+            Console.WriteLine("IsJobValid: " + new JobBus().IsJobValid(levels.Length, levels[0], levels.ElementAtOrDefault(1), levels.ElementAtOrDefault(2)));
             Console.WriteLine("IsSupervisor: " + transactionBus.IsSupervisor(card));
 
             if (!bin.All(char.IsDigit))
