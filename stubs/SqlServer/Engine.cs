@@ -37,6 +37,7 @@ namespace SqlServerStandIn
             db = new SqliteConnection("Data Source=" + path);
             db.Open();
             db.CreateFunction("tsql_left", (string s, long n) => s?.Substring(0, (int)Math.Min(Math.Max(n, 0), s.Length)));
+            db.CreateFunction("getdate", () => Values.Iso(DateTime.Now), isDeterministic: false);
             Exec("PRAGMA journal_mode=WAL; PRAGMA synchronous=NORMAL;" +
                  "CREATE TABLE IF NOT EXISTS __procedures (name TEXT PRIMARY KEY COLLATE NOCASE, params TEXT, body TEXT)");
             LoadColumns();
@@ -293,7 +294,11 @@ namespace SqlServerStandIn
         static readonly CultureInfo US = new CultureInfo("en-US");
         static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
 
-        public static string Iso(DateTime d) => d.ToString("yyyy-MM-dd HH:mm:ss.fff", Inv);
+        /// <summary>A datetime rounded as SQL Server keeps it (to 1/300 s), as stored text.</summary>
+        public static string Iso(DateTime d) => Round(d).ToString("yyyy-MM-dd HH:mm:ss.fff", Inv);
+
+        public static DateTime Round(DateTime d) =>
+            d.Date.AddMilliseconds(Math.Round(Math.Round(d.TimeOfDay.Ticks * 300.0 / TimeSpan.TicksPerSecond) * 10 / 3.0));
 
         public static Kind KindOf(string decl)
         {

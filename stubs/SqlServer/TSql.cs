@@ -1,6 +1,6 @@
 // SQL Server stand-in (stubs/SqlServer): turns the T-SQL the project uses into SQLite SQL.
 // Handled: [brackets] and dbo., TOP n, LEFT(), + between strings, SCOPE_IDENTITY(),
-// OUTPUT inserted.X, GETDATE(), case-insensitive @parameters, 'True'/'False' and date strings
+// OUTPUT inserted.X, case-insensitive @parameters, 'True'/'False' and date strings
 // compared with bit and datetime columns, and the CREATE TABLE forms of the schema script.
 using System.Globalization;
 using System.Text;
@@ -149,7 +149,6 @@ namespace SqlServerStandIn
                 bool call = i + 1 < s.Count && s[i + 1].Is("(") && s[i].Type == T.Ident;
                 if (call && s[i].Is("LEFT")) s[i].Text = "tsql_left";
                 else if (call && s[i].Is("SCOPE_IDENTITY")) { s.RemoveRange(i + 1, 2); s[i] = new Tok(T.Param, "@__scope_identity"); }
-                else if (call && s[i].Is("GETDATE")) { s.RemoveRange(i + 1, 2); s[i] = new Tok(T.Ident, NowSql); }
             }
 
             // + next to a string literal or a CAST to a string type concatenates.
@@ -182,8 +181,6 @@ namespace SqlServerStandIn
                 if (s[i].Type == T.Ident && s[i].Name.Equals("dbo", StringComparison.OrdinalIgnoreCase) && s[i + 1].Is(".") && s[i + 2].Type == T.Ident)
                     s.RemoveRange(i, 2);
         }
-
-        public const string NowSql = "strftime('%Y-%m-%d %H:%M:%f','now','localtime')";
 
         /// <summary>Finds the column each parameter or literal is compared with or inserted into:
         /// parameters get that column's kind, 'True'/'False' and date literals are rewritten.</summary>
@@ -242,7 +239,7 @@ namespace SqlServerStandIn
         }
 
         /// <summary>CREATE TABLE in the schema's T-SQL form: int IDENTITY(1,1) ... PRIMARY KEY becomes
-        /// an AUTOINCREMENT rowid key; string columns compare case-insensitively; GETDATE() defaults.</summary>
+        /// an AUTOINCREMENT rowid key; string columns compare case-insensitively.</summary>
         public static string CreateTable(List<Tok> toks)
         {
             var s = Sig(toks);
@@ -263,7 +260,6 @@ namespace SqlServerStandIn
                     if (i + 1 < s.Count && s[i + 1].Is("(")) i = Match(s, i + 1);
                     continue;
                 }
-                if (t.Is("GETDATE") && i + 2 < s.Count && s[i + 1].Is("(")) { sb.Append(NowSql).Append(' '); i += 2; continue; }
                 if (depth == 1 && t.Type == T.Ident && i + 1 < s.Count && s[i + 1].Type == T.Ident && s[i + 1].Is("int")
                     && i + 2 < s.Count && s[i + 2].Is("IDENTITY"))
                 {

@@ -207,6 +207,7 @@ namespace SqlServerStandIn
             }
             catch (SqlError e)
             {
+                Console.Error.WriteLine("error {0}: {1}", e.Number, e.Message);
                 parts.Add(Error(e));
                 parts.Add(Done(rpc ? TokDoneProc : TokDone, DoneError, 0, 0));
             }
