@@ -43,19 +43,29 @@ namespace SqlServerStandIn
             LoadColumns();
         }
 
-        /// <summary>Opens the database file; a missing one is created from the schema script.</summary>
+        /// <summary>Opens the database file; a missing or empty one is created from the schema
+        /// script (its GO-separated batches, all or nothing).</summary>
         public static Engine Open(string path, string schemaPath)
         {
-            bool create = !File.Exists(path);
             Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(path)));
             var engine = new Engine(path);
-            if (create && schemaPath != null)
+            if (engine.tables.Count > 0) return engine;
+            if (schemaPath == null) throw new ArgumentException("The database " + path + " has no tables: give --schema.");
+            var batches = System.Text.RegularExpressions.Regex.Split(File.ReadAllText(schemaPath), @"^\s*GO\s*$",
+                System.Text.RegularExpressions.RegexOptions.Multiline | System.Text.RegularExpressions.RegexOptions.IgnoreCase);
+            engine.Exec("BEGIN");
+            try
             {
-                var batches = System.Text.RegularExpressions.Regex.Split(File.ReadAllText(schemaPath), @"^\s*GO\s*$",
-                    System.Text.RegularExpressions.RegexOptions.Multiline | System.Text.RegularExpressions.RegexOptions.IgnoreCase);
                 foreach (var batch in batches) engine.ExecuteBatch(batch, new Dictionary<string, object>());
-                Console.WriteLine("Created {0} from {1}", path, schemaPath);
+                engine.Exec("COMMIT");
             }
+            catch (Exception)
+            {
+                engine.Exec("ROLLBACK");
+                engine.LoadColumns();
+                throw;
+            }
+            Console.WriteLine("Created {0} from {1}", path, schemaPath);
             return engine;
         }
 

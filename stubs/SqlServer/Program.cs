@@ -3,7 +3,8 @@
 // procedure on SQLite (Microsoft.Data.Sqlite). Not SQL Server: it translates only the T-SQL the
 // project uses. Start:
 //   dotnet run --project stubs/SqlServer -- --port 11433 --db .data/PRIDALIN.db --schema 002_PRIDALINKeeperCareDomain/database/PRIDALIN.sql
-// The database file is created from the schema script when it is absent and kept between runs.
+// The database file is created from the schema script when it is absent (or has no tables) and
+// kept between runs.
 using System.Net;
 using System.Net.Sockets;
 
@@ -26,7 +27,13 @@ namespace SqlServerStandIn
                 }
             }
 
-            var engine = Engine.Open(dbPath, schemaPath);
+            Engine engine;
+            try { engine = Engine.Open(dbPath, schemaPath); }
+            catch (Exception e) when (e is SqlError || e is IOException || e is ArgumentException)
+            {
+                Console.Error.WriteLine("Cannot open the database: " + e.Message);
+                return 1;
+            }
             var listener = new TcpListener(IPAddress.Loopback, port);
             listener.Start();
             Console.WriteLine("SQL Server stand-in listening on 127.0.0.1:{0}, database {1}", port, Path.GetFullPath(dbPath));
