@@ -630,6 +630,7 @@ Partial Public Class PRIDALINDataSet
             Me.columnAttributeNo.ReadOnly = true
             Me.columnAttributeNo.Unique = true
             Me.columnName.AllowDBNull = false
+            Me.columnName.MaxLength = 50
             Me.columnIsEditable.AllowDBNull = false
             Me.columnLastModified.AllowDBNull = false
         End Sub

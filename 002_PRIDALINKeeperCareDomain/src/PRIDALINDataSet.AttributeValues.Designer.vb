@@ -207,7 +207,9 @@ Partial Public Class PRIDALINDataSet
             Me.columnAttributeValueNo.Unique = true
             Me.columnAttributeNo.AllowDBNull = false
             Me.columnValue.AllowDBNull = false
+            Me.columnValue.MaxLength = 255
             Me.columnValueType.AllowDBNull = false
+            Me.columnValueType.MaxLength = 20
             Me.columnParentEligible.AllowDBNull = false
             Me.columnLastModified.AllowDBNull = false
         End Sub

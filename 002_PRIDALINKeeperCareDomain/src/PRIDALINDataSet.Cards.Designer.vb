@@ -181,6 +181,8 @@ Partial Public Class PRIDALINDataSet
             Me.columnCardNo.Unique = true
             Me.columnActive.AllowDBNull = false
             Me.columnId.AllowDBNull = false
+            Me.columnId.MaxLength = 50
+            Me.columnPIN.MaxLength = 50
             Me.columnLastModified.AllowDBNull = false
         End Sub
         

@@ -154,6 +154,7 @@ Partial Public Class PRIDALINDataSet
             Me.columnEmailAddressNo.ReadOnly = true
             Me.columnEmailAddressNo.Unique = true
             Me.columnAddress.AllowDBNull = false
+            Me.columnAddress.MaxLength = 255
             Me.columnLastModified.AllowDBNull = false
         End Sub
         

@@ -154,6 +154,7 @@ Partial Public Class PRIDALINDataSet
             Me.columnGroupNo.ReadOnly = true
             Me.columnGroupNo.Unique = true
             Me.columnGroupName.AllowDBNull = false
+            Me.columnGroupName.MaxLength = 50
             Me.columnLastModified.AllowDBNull = false
         End Sub
         

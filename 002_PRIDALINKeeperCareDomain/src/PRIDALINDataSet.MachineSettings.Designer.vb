@@ -181,6 +181,7 @@ Partial Public Class PRIDALINDataSet
             Me.columnMachineSettingNo.Unique = true
             Me.columnMachineNo.AllowDBNull = false
             Me.columnAttributeValueNo.AllowDBNull = false
+            Me.columnValue.MaxLength = 255
             Me.columnLastModified.AllowDBNull = false
         End Sub
         

@@ -259,11 +259,16 @@ Partial Public Class PRIDALINDataSet
             Me.columnMachineNo.Unique = true
             Me.columnActive.AllowDBNull = false
             Me.columnId.AllowDBNull = false
+            Me.columnId.MaxLength = 50
             Me.columnIP.AllowDBNull = false
+            Me.columnIP.MaxLength = 50
             Me.columnPort.AllowDBNull = false
+            Me.columnFirmware.MaxLength = 50
             Me.columnLastModified.AllowDBNull = false
             Me.columnMachineType.AllowDBNull = false
+            Me.columnMachineType.MaxLength = 50
             Me.columnPreviousMachineType.AllowDBNull = false
+            Me.columnPreviousMachineType.MaxLength = 50
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

@@ -263,6 +263,7 @@ Partial Public Class PRIDALINDataSet
             Me.columnGroupNo.AllowDBNull = false
             Me.columnUserNo.AllowDBNull = false
             Me.columnPeriodType.AllowDBNull = false
+            Me.columnPeriodType.MaxLength = 1
             Me.columnLimitPeriod.AllowDBNull = false
             Me.columnLimitAmount.AllowDBNull = false
             Me.columnActive.AllowDBNull = false

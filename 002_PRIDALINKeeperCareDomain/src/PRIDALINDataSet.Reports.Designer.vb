@@ -194,6 +194,7 @@ Partial Public Class PRIDALINDataSet
             Me.columnReportNo.Unique = true
             Me.columnAutoEnable.AllowDBNull = false
             Me.columnName.AllowDBNull = false
+            Me.columnName.MaxLength = 50
             Me.columnLastModified.AllowDBNull = false
         End Sub
         

@@ -221,7 +221,11 @@ Partial Public Class PRIDALINDataSet
             Me.columnActive.AllowDBNull = false
             Me.columnRoleNo.AllowDBNull = false
             Me.columnAccount.AllowDBNull = false
+            Me.columnAccount.MaxLength = 50
             Me.columnPassword.AllowDBNull = false
+            Me.columnPassword.MaxLength = 50
+            Me.columnFirstName.MaxLength = 50
+            Me.columnLastName.MaxLength = 50
             Me.columnLastModified.AllowDBNull = false
         End Sub
         

@@ -220,7 +220,9 @@ Partial Public Class PRIDALINDataSet
             Me.columnUserNo.Unique = true
             Me.columnActive.AllowDBNull = false
             Me.columnName.AllowDBNull = false
+            Me.columnName.MaxLength = 50
             Me.columnCardNo.AllowDBNull = false
+            Me.columnId.MaxLength = 50
             Me.columnLastModified.AllowDBNull = false
             Me.columnSupervisor.AllowDBNull = false
         End Sub

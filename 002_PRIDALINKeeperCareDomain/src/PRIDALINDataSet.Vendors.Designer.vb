@@ -181,6 +181,8 @@ Partial Public Class PRIDALINDataSet
             Me.columnVendorNo.Unique = true
             Me.columnActive.AllowDBNull = false
             Me.columnName.AllowDBNull = false
+            Me.columnName.MaxLength = 50
+            Me.columnPhone.MaxLength = 50
             Me.columnLastModified.AllowDBNull = false
         End Sub
         

@@ -289,6 +289,9 @@ Partial Public Class PRIDALINDataSet
             MyBase.Columns.Add(Me.columnMachineNo)
             Me.columnProductNo = New Global.System.Data.DataColumn("ProductNo", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnProductNo)
+            Me.columnMachinesId.MaxLength = 50
+            Me.columnProductsPartNum.MaxLength = 50
+            Me.columnProductsDescription.MaxLength = 250
             Me.columnMachineBinsBin.AllowDBNull = false
             Me.columnMachineBinsMinQty.AllowDBNull = false
             Me.columnMachineBinsMaxQty.AllowDBNull = false
