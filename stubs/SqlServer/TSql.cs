@@ -170,9 +170,9 @@ namespace SqlServerStandIn
             Coerce(s, columnKind, paramKinds);
 
             // Keep tokens apart: the whitespace between them was dropped.
-            var output2 = new List<Tok>();
-            foreach (var t in s) { output2.Add(t); output2.Add(new Tok(T.Ws, " ")); }
-            return output2;
+            var spaced = new List<Tok>();
+            foreach (var t in s) { spaced.Add(t); spaced.Add(new Tok(T.Ws, " ")); }
+            return spaced;
         }
 
         public static void RemoveDbo(List<Tok> s)
