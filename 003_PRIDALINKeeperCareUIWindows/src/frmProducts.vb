@@ -132,8 +132,7 @@ Public Class frmProducts
          .DefaultCellStyle.Format = "d"
       End With
       ProductsDGV.Columns.Add(currentQtyDGVC)
-      ' Column names are looked up without regard to case, so this finds "CurrentQtyDGVC".
-      ProductsDGV.Columns("currentQtyDGVC").Visible = False
+      ProductsDGV.Columns("CurrentQtyDGVC").Visible = False
 
       Dim minQtyDGVC As New DataGridViewTextBoxColumn()
       With minQtyDGVC
@@ -145,7 +144,7 @@ Public Class frmProducts
          .DefaultCellStyle.Format = "d"
       End With
       ProductsDGV.Columns.Add(minQtyDGVC)
-      ProductsDGV.Columns("minQtyDGVC").Visible = False
+      ProductsDGV.Columns("MinQtyDGVC").Visible = False
 
       Dim orderQtyDGVC As New DataGridViewTextBoxColumn()
       With orderQtyDGVC
