@@ -32,7 +32,7 @@ Partial Class frmEmailAddresses
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.ReportsCB = New System.Windows.Forms.ComboBox()
-        Me.ReportEmailsDGV = New System.Windows.Forms.DataGridView()
+        Me.RecipientsDGV = New System.Windows.Forms.DataGridView()
         Me.AddBtn = New System.Windows.Forms.Button()
         Me.EmailTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.RemoveBtn = New System.Windows.Forms.Button()
@@ -40,7 +40,7 @@ Partial Class frmEmailAddresses
         Me.Panel1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.AvailableEmailsDGV, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ReportEmailsDGV, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RecipientsDGV, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Panel1
@@ -122,18 +122,18 @@ Partial Class frmEmailAddresses
         Me.ReportsCB.Size = New System.Drawing.Size(207, 21)
         Me.ReportsCB.TabIndex = 1
         '
-        'ReportEmailsDGV
+        'RecipientsDGV
         '
-        Me.ReportEmailsDGV.AllowUserToAddRows = False
-        Me.ReportEmailsDGV.AllowUserToDeleteRows = False
-        Me.ReportEmailsDGV.BackgroundColor = System.Drawing.SystemColors.Window
-        Me.ReportEmailsDGV.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.ReportEmailsDGV.Location = New System.Drawing.Point(342, 110)
-        Me.ReportEmailsDGV.Name = "ReportEmailsDGV"
-        Me.ReportEmailsDGV.ReadOnly = True
-        Me.ReportEmailsDGV.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.ReportEmailsDGV.Size = New System.Drawing.Size(275, 185)
-        Me.ReportEmailsDGV.TabIndex = 35
+        Me.RecipientsDGV.AllowUserToAddRows = False
+        Me.RecipientsDGV.AllowUserToDeleteRows = False
+        Me.RecipientsDGV.BackgroundColor = System.Drawing.SystemColors.Window
+        Me.RecipientsDGV.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.RecipientsDGV.Location = New System.Drawing.Point(342, 110)
+        Me.RecipientsDGV.Name = "RecipientsDGV"
+        Me.RecipientsDGV.ReadOnly = True
+        Me.RecipientsDGV.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.RecipientsDGV.Size = New System.Drawing.Size(275, 185)
+        Me.RecipientsDGV.TabIndex = 35
         '
         'AddBtn
         '
@@ -173,7 +173,7 @@ Partial Class frmEmailAddresses
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.RemoveBtn)
         Me.Controls.Add(Me.AddBtn)
-        Me.Controls.Add(Me.ReportEmailsDGV)
+        Me.Controls.Add(Me.RecipientsDGV)
         Me.Controls.Add(Me.ReportsCB)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label3)
@@ -188,7 +188,7 @@ Partial Class frmEmailAddresses
         Me.Panel1.ResumeLayout(False)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.AvailableEmailsDGV, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ReportEmailsDGV, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RecipientsDGV, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -201,7 +201,7 @@ Partial Class frmEmailAddresses
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents ReportsCB As System.Windows.Forms.ComboBox
-    Friend WithEvents ReportEmailsDGV As System.Windows.Forms.DataGridView
+    Friend WithEvents RecipientsDGV As System.Windows.Forms.DataGridView
     Friend WithEvents AddBtn As System.Windows.Forms.Button
     Friend WithEvents EmailTip As System.Windows.Forms.ToolTip
     Friend WithEvents RemoveBtn As System.Windows.Forms.Button

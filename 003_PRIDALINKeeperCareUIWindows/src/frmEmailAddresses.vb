@@ -1,6 +1,6 @@
 ''' <summary>
-''' Email Manager: the addresses each report is e-mailed to. The right grid lists the recipients of
-''' the report chosen in the combo (ReportEmails), the left grid the other addresses
+''' Email Manager: the addresses each report is e-mailed to. The right grid lists the addresses
+''' linked to the report chosen in the combo (ReportEmails), the left grid the other addresses
 ''' (EmailAddresses), which are added, edited and deleted there. Both bind to the shared dataset
 ''' singleton.
 ''' </summary>
@@ -10,15 +10,17 @@ Public Class frmEmailAddresses
 
     Private pridalinDSSingleton As Domain.PRIDALINDataSetSingleton = Domain.PRIDALINDataSetSingleton.GetInstance
     Private reportsBS As BindingSource
-    Private emailAddressesBS, availableEmailsBS As BindingSource
-    Private reportEmailsBS As BindingSource
+    Private availableEmailsBS, recipientsBS As BindingSource
     Private formLoaded As Boolean = False
     Private isRowDirty As Boolean = False
 
 #Region "DGV Column creation"
-    Private Sub AddDGVColumns()
-        Me.AvailableEmailsDGV.AutoGenerateColumns = False
-        Me.AvailableEmailsDGV.Columns.Clear()
+    ''' <summary>
+    ''' Both grids list EmailAddresses rows: the address, with its number and time stamp hidden.
+    ''' </summary>
+    Private Sub AddDGVColumns(ByVal grid As DataGridView)
+        grid.AutoGenerateColumns = False
+        grid.Columns.Clear()
 
         Dim dgvcEmailAddressNo As New DataGridViewTextBoxColumn
         With dgvcEmailAddressNo
@@ -26,7 +28,7 @@ Public Class frmEmailAddresses
             .DataPropertyName = "EmailAddressNo"
             .Visible = False
         End With
-        Me.AvailableEmailsDGV.Columns.Add(dgvcEmailAddressNo)
+        grid.Columns.Add(dgvcEmailAddressNo)
 
         Dim dgvcAddress As New DataGridViewTextBoxColumn
         With dgvcAddress
@@ -35,7 +37,7 @@ Public Class frmEmailAddresses
             .DataPropertyName = "Address"
             .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         End With
-        Me.AvailableEmailsDGV.Columns.Add(dgvcAddress)
+        grid.Columns.Add(dgvcAddress)
 
         Dim dgvcLastModified As New DataGridViewTextBoxColumn
         With dgvcLastModified
@@ -43,38 +45,23 @@ Public Class frmEmailAddresses
             .DataPropertyName = "LastModified"
             .Visible = False
         End With
-        Me.AvailableEmailsDGV.Columns.Add(dgvcLastModified)
-
-        Me.ReportEmailsDGV.AutoGenerateColumns = False
-        Me.ReportEmailsDGV.Columns.Clear()
-
-        ' A lookup: the stored EmailAddressNo is shown as its address.
-        Dim dgvcRecipient As New DataGridViewComboBoxColumn
-        With dgvcRecipient
-            .Name = "EmailAddressNoDGVC"
-            .HeaderText = "Email Address"
-            .DataSource = emailAddressesBS
-            .DataPropertyName = "EmailAddressNo"
-            .DisplayMember = "Address"
-            .ValueMember = "EmailAddressNo"
-            .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-            .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
-        End With
-        Me.ReportEmailsDGV.Columns.Add(dgvcRecipient)
+        grid.Columns.Add(dgvcLastModified)
     End Sub
 
     ''' <summary>
-    ''' Filters the recipients to the chosen report and the available list to the addresses it
-    ''' does not go to yet.
+    ''' Splits the addresses by the ReportEmails rows of the chosen report: those it goes to on the
+    ''' right, the others on the left.
     ''' </summary>
     Private Sub PopulateAllDGV()
         If Me.ReportsCB.SelectedValue Is Nothing Then Return
-        reportEmailsBS.Filter = String.Format("ReportNo = {0}", Me.ReportsCB.SelectedValue)
         Dim linked As New List(Of String)
-        For Each drv As DataRowView In reportEmailsBS
-            linked.Add(drv("EmailAddressNo").ToString)
+        For Each row As DataRow In pridalinDSSingleton.PRIDALINDataSet.ReportEmails.Select(String.Format("ReportNo = {0}", Me.ReportsCB.SelectedValue))
+            linked.Add(row("EmailAddressNo").ToString)
         Next
-        availableEmailsBS.Filter = If(linked.Count = 0, "", String.Format("EmailAddressNo NOT IN ({0})", String.Join(",", linked)))
+        Dim linkedList As String = String.Join(",", linked)
+        availableEmailsBS.Filter = If(linked.Count = 0, "", String.Format("EmailAddressNo NOT IN ({0})", linkedList))
+        ' With no recipient the filter matches nothing, as the key is never null.
+        recipientsBS.Filter = If(linked.Count = 0, "EmailAddressNo IS NULL", String.Format("EmailAddressNo IN ({0})", linkedList))
     End Sub
 #End Region
 
@@ -91,13 +78,14 @@ Public Class frmEmailAddresses
             .DisplayMember = "Name"
             .ValueMember = "ReportNo"
         End With
-        Me.emailAddressesBS = New BindingSource(ds, ds.EmailAddresses.TableName)
         Me.availableEmailsBS = New BindingSource(ds, ds.EmailAddresses.TableName)
         Me.availableEmailsBS.Sort = "Address"
-        Me.reportEmailsBS = New BindingSource(ds, ds.ReportEmails.TableName)
+        Me.recipientsBS = New BindingSource(ds, ds.EmailAddresses.TableName)
+        Me.recipientsBS.Sort = "Address"
         Me.AvailableEmailsDGV.DataSource = Me.availableEmailsBS
-        Me.ReportEmailsDGV.DataSource = Me.reportEmailsBS
-        Me.AddDGVColumns()
+        Me.RecipientsDGV.DataSource = Me.recipientsBS
+        Me.AddDGVColumns(Me.AvailableEmailsDGV)
+        Me.AddDGVColumns(Me.RecipientsDGV)
         Me.PopulateAllDGV()
 
         Me.formLoaded = True
@@ -175,10 +163,12 @@ Public Class frmEmailAddresses
 
     Private Sub RemoveBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveBtn.Click
         log.DebugFormat("{0} event handler fired.", Reflection.MethodBase.GetCurrentMethod.Name)
-        If ReportEmailsDGV.SelectedRows.Count > 0 Then
-            Dim rows = (From gRow As DataGridViewRow In ReportEmailsDGV.SelectedRows Select CType(gRow.DataBoundItem, DataRowView).Row).ToList()
-            For Each row As DataRow In rows
-                row.Delete()
+        If RecipientsDGV.SelectedRows.Count > 0 Then
+            For Each gRow As DataGridViewRow In RecipientsDGV.SelectedRows
+                Dim expression As String = String.Format("ReportNo = {0} AND EmailAddressNo = {1}", Me.ReportsCB.SelectedValue, gRow.Cells("EmailAddressNoDGVC").Value)
+                For Each reportEmailsRow As DataRow In pridalinDSSingleton.PRIDALINDataSet.ReportEmails.Select(expression)
+                    reportEmailsRow.Delete()
+                Next
             Next
             pridalinDSSingleton.Update_ReportEmails()
             PopulateAllDGV()
