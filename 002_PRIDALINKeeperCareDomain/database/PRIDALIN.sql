@@ -406,8 +406,8 @@ WHERE AttributeNo = (SELECT AttributeNo FROM dbo.Attributes WHERE Name = 'Custom
 INSERT INTO dbo.Products (Active, IsEditable, PartNum, Description, VendorNo, PackageQty, Price, CurrentQty, MinQty, OrderQty, LastModified)
 VALUES (1, 0, 'Empty', 'Empty', NULL, 0, 0, 0, 0, 0, GETDATE());
 
-INSERT INTO dbo.Reports (AutoEnable, Name, FrequencyNo, NextRunDT, LastModified)
-SELECT 0, r.Name, (SELECT AttributeValueNo FROM dbo.AttributeValues WHERE Value = 'Daily'), NULL, GETDATE()
+INSERT INTO dbo.Reports (AutoEnable, Name, FrequencyNo, NextRunDT, LastModified, attachmentXLS, attachmentCSV)
+SELECT 0, r.Name, (SELECT AttributeValueNo FROM dbo.AttributeValues WHERE Value = 'Daily'), NULL, GETDATE(), 1, 1
 FROM (
           SELECT 'Usage By Machine' AS Name, 1 AS Seq
     UNION ALL SELECT 'Usage By Machine - Extended', 2
