@@ -6,6 +6,7 @@ Public Class rptLowBinInventory
 
     Public Sub New()
         MyBase.New("rptLowBinInventory.rpt", "MachineBins")
+        Me.RecordSelectionFormula = "CurrentQty < MinQty"
     End Sub
 
 End Class

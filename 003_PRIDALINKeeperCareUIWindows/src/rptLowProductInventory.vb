@@ -6,6 +6,7 @@ Public Class rptLowProductInventory
 
     Public Sub New()
         MyBase.New("rptLowProductInventory.rpt", "Products")
+        Me.RecordSelectionFormula = "CurrentQty < MinQty"
     End Sub
 
 End Class

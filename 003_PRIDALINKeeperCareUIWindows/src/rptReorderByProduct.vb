@@ -6,6 +6,7 @@ Public Class rptReorderByProduct
 
     Public Sub New()
         MyBase.New("rptReorderByProduct.rpt", "MachineBins")
+        Me.RecordSelectionFormula = "CurrentQty < Capacity AND ProductNo <> 1"
     End Sub
 
 End Class

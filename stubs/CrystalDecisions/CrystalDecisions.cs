@@ -70,6 +70,9 @@ namespace CrystalDecisions.CrystalReports.Engine
     {
         public DataSet DataSource { get; private set; }
 
+        /// <summary>Which rows of the table the report lists (a DataView row filter here); empty for all.</summary>
+        public string RecordSelectionFormula { get; set; } = "";
+
         public void SetDataSource(DataSet dataSet)
         {
             DataSource = dataSet;
@@ -149,8 +152,9 @@ namespace CrystalDecisions.Windows.Forms
             var texts = report.Sections.SelectMany(s => s.ReportObjects).OfType<TextObject>()
                 .Select(t => t.Name + ": " + t.Text);
             header.Text = report.ResourceName + "    " + string.Join("    ", texts);
-            grid.DataSource = report.DataSource;
-            grid.DataMember = report.DataSource == null ? "" : report.TableName;
+            grid.DataMember = "";
+            grid.DataSource = report.DataSource == null ? null
+                : new DataView(report.DataSource.Tables[report.TableName], report.RecordSelectionFormula, "", DataViewRowState.CurrentRows);
         }
     }
 }

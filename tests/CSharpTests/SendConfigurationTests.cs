@@ -44,7 +44,7 @@ namespace PRIDALIN.KeeperCare.CSharpTests
                 "INSERT INTO Machines (Active, Id, IP, Port, LastModified, MachineType, PreviousMachineType) " +
                 "OUTPUT inserted.MachineNo VALUES (1, @Value, '127.0.0.1', @Key, @Now, 'Keeper', 'new')",
                 port, "send-" + Guid.NewGuid().ToString("N").Substring(0, 20));
-            PRIDALINDataSetSingleton.GetInstance().Fill_Machines();
+            PRIDALINDataSetSingleton.GetInstance().Fill_All();
             return machineNo;
         }
 
@@ -67,7 +67,7 @@ namespace PRIDALIN.KeeperCare.CSharpTests
             Insert("INSERT INTO MachineBins (MachineNo, Bin, ProductNo, Capacity, CurrentQty, MinQty, LastModified, " +
                 "GroupVending, LimitVending, GroupNo, ItemPerDay, ItemPerWeek) " +
                 "OUTPUT inserted.MachineBinNo VALUES (@Key, @Value, 1, 6, 2, 1, @Now, 0, 0, 0, 0, 99)", machineNo, 800);
-            PRIDALINDataSetSingleton.GetInstance().Fill_MachineBins();
+            PRIDALINDataSetSingleton.GetInstance().Fill_All();
             int machineKitNo = Insert("INSERT INTO MachineKits (MachineNo, Kit, LastModified) " +
                 "OUTPUT inserted.MachineKitNo VALUES (@Key, @Value, @Now)", machineNo, "003");
             Insert("INSERT INTO KitBins (MachineKitNo, BinNo, Position, LastModified) " +

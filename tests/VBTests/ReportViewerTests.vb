@@ -50,7 +50,7 @@ End Class
 ''' <summary>
 ''' Each viewer, opened for a one-day range chosen in frmReports, prints that range in its header
 ''' and hands its report the rows of its table: for the usage reports the day's transaction only,
-''' not the next day's; for the inventory reports the low bin or product.
+''' not the next day's; for the inventory reports the low bin or product, and not the 'Empty' product's.
 ''' </summary>
 Public Class ReportViewerTests
     Implements IClassFixture(Of ReportViewerData)
@@ -92,7 +92,12 @@ Public Class ReportViewerTests
 
             Assert.Equal(data.Day.ToShortDateString, CType(report.Section2.ReportObjects("StartDate"), TextObject).Text)
             Assert.Equal(data.Day.ToShortDateString, CType(report.Section2.ReportObjects("EndDate"), TextObject).Text)
-            Assert.Single(report.DataSource.Tables(table).Select(String.Format(filter, data.PartNum, data.ProductNo)))
+            ' What the report lists: its table's rows that its record selection keeps (the low ones).
+            Dim selection = report.RecordSelectionFormula
+            Dim listed = Function(rows As String) New DataView(report.DataSource.Tables(table),
+                If(selection = "", rows, "(" & selection & ") AND (" & rows & ")"), "", DataViewRowState.CurrentRows).Count
+            Assert.Equal(1, listed(String.Format(filter, data.PartNum, data.ProductNo)))
+            If selection <> "" Then Assert.Equal(0, listed("ProductNo = 1 AND CurrentQty >= MinQty"))
         End Using
     End Sub
 End Class
