@@ -1,8 +1,7 @@
 using System;
-using System.Configuration;
-using System.Data.SqlClient;
 using PRIDALIN.KeeperCare.Business;
 using Xunit;
+using static PRIDALIN.KeeperCare.CSharpTests.ReportMail;
 
 namespace PRIDALIN.KeeperCare.CSharpTests
 {
@@ -13,28 +12,10 @@ namespace PRIDALIN.KeeperCare.CSharpTests
     /// </summary>
     public class VendTests
     {
-        private static readonly string connectionString = ConfigurationManager.ConnectionStrings[
-            "PRIDALIN.KeeperCare.Domain.My.MySettings.PRIDALINConnectionString"].ConnectionString;
         private static readonly Random random = new Random();
         private readonly TransactionBus transactionBus = new TransactionBus();
         private string ip, card;
         private int machineNo, cardNo, userNo, productNo;
-
-        /// <summary>Runs the SQL with @p0, @p1 … bound to the values; returns the first column as an int.</summary>
-        private static int Sql(string sql, params object[] values)
-        {
-            using (SqlConnection connection = new SqlConnection(connectionString))
-            using (SqlCommand command = new SqlCommand(sql, connection))
-            {
-                for (int i = 0; i < values.Length; i++)
-                {
-                    command.Parameters.AddWithValue("@p" + i, values[i]);
-                }
-                connection.Open();
-                object result = command.ExecuteScalar();
-                return result == null || result is DBNull ? 0 : Convert.ToInt32(result);
-            }
-        }
 
         /// <summary>Adds an active card with PIN 1234 and a user, and links the card to the machine.</summary>
         private string AddCard(out int newCardNo, out int newUserNo)
