@@ -27,7 +27,7 @@ Partial Class frmEmailAddresses
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.AvailableEmailsDGV = New System.Windows.Forms.DataGridView()
+        Me.AvailableEmailsDGV = New BoundDataGridView()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()

@@ -27,7 +27,7 @@ Partial Class frmMachines
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.MachinesDGV = New System.Windows.Forms.DataGridView
+        Me.MachinesDGV = New BoundDataGridView
         Me.Label2 = New System.Windows.Forms.Label
         Me.Panel1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()

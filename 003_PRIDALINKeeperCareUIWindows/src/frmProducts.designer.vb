@@ -27,7 +27,7 @@ Partial Class frmProducts
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.Label5 = New System.Windows.Forms.Label
-        Me.ProductsDGV = New System.Windows.Forms.DataGridView
+        Me.ProductsDGV = New BoundDataGridView
         Me.Label1 = New System.Windows.Forms.Label
         Me.Panel1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
