@@ -54,7 +54,8 @@ PASSED=0; FAILED=0
 run_tests() {
   local dll=$1 xml=$DATA/$(basename "$1" .dll).xml; shift
   rm -f "$xml"
-  "$@" mono "$XUNIT" "$dll" -parallel none -noshadow -xml "$xml"
+  # Mono can hang in its shutdown after the runner has written its results: give it a limit.
+  "$@" timeout -k 10 900 mono "$XUNIT" "$dll" -parallel none -noshadow -xml "$xml"
   if [ -f "$xml" ]; then
     PASSED=$((PASSED + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
     FAILED=$((FAILED + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9) + $(grep -o 'errors="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
