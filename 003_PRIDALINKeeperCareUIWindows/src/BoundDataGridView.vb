@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.Reflection
 
 ''' <summary>
-''' The DataGridView of the grids that add and edit bound rows (products, machines, cards, e-mail
+''' The DataGridView of the grids that add and edit bound rows (products, machines, cards, reports, e-mail
 ''' addresses). On .NET it is a plain DataGridView. Mono's DataGridView (6.8) raises neither
 ''' DefaultValuesNeeded nor RowValidating/RowValidated, its IsCurrentRowDirty is always False, it
 ''' raises CellValidated before it stores the edited value, and when the new row is entered it
@@ -57,6 +57,25 @@ Public Class BoundDataGridView
         End Try
         editedRow = Nothing
     End Sub
+
+    ''' <summary>Mono deletes the selected rows on the Delete key without UserDeletingRow and UserDeletedRow; this raises them as .NET does.</summary>
+    Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+        If Not onMono OrElse e.KeyData <> Keys.Delete OrElse Not AllowUserToDeleteRows Then Return MyBase.ProcessDataGridViewKey(e)
+        Dim deleted As New List(Of DataGridViewRow)
+        For Each row As DataGridViewRow In SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+            Dim deleting As New DataGridViewRowCancelEventArgs(row)
+            OnUserDeletingRow(deleting)
+            If deleting.Cancel Then row.Selected = False Else deleted.Add(row)
+        Next
+        busy = True
+        Try
+            MyBase.ProcessDataGridViewKey(e)
+        Finally
+            busy = False
+        End Try
+        deleted.ForEach(Sub(row) OnUserDeletedRow(New DataGridViewRowEventArgs(row)))
+        Return True
+    End Function
 
     Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
         If Not settingDefaults AndAlso e.RowIndex >= 0 Then editedRow = Rows.SharedRow(e.RowIndex)

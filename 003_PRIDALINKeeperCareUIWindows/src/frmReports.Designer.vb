@@ -33,7 +33,7 @@ Partial Class frmReports
         Me.RptToLbl = New System.Windows.Forms.Label()
         Me.FromDateDtp = New System.Windows.Forms.DateTimePicker()
         Me.ToDateDtp = New System.Windows.Forms.DateTimePicker()
-        Me.ReportsDGV = New System.Windows.Forms.DataGridView()
+        Me.ReportsDGV = New BoundDataGridView()
         Me.Panel1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ReportsDGV, System.ComponentModel.ISupportInitialize).BeginInit()

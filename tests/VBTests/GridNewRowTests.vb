@@ -38,4 +38,29 @@ Public Class GridNewRowTests
         Assert.Equal(1, ReportViewerData.Sql("SELECT COUNT(*) FROM Products WHERE PartNum = @p0 AND Active = 1 AND IsEditable = 1 AND PackageQty = 1", partNum))
     End Sub
 
+    ''' <summary>
+    ''' Selects each product's row in frmProducts and presses Delete; the message boxes the form's
+    ''' UserDeletingRow shows are closed, not answered No.
+    ''' </summary>
+    <Fact>
+    Public Sub DeleteKeyKeepsAProductWithTransactionsAndDeletesOneWithout()
+        Dim vended = New ReportViewerData().PartNum, unused = "P" & Guid.NewGuid().ToString("N").Substring(0, 12)
+        AddByTyping(New frmProducts, "ProductsDGV", "PartNumDGVC", unused, "DescriptionDGVC", "Gloves")
+        Using form As New frmProducts, closer As New Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().DeclaringType Is GetType(MessageBox))?.Close()
+            closer.Start()
+            form.Show()
+            Dim grid = CType(form.Controls.Find("ProductsDGV", True)(0), DataGridView)
+            For Each partNum In {vended, unused}
+                Dim row = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) partNum.Equals(r.Cells("PartNumDGVC").Value))
+                grid.CurrentCell = row.Cells("PartNumDGVC")
+                row.Selected = True
+                grid.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            Next
+        End Using
+        Assert.Single(PRIDALIN.KeeperCare.Domain.PRIDALINDataSetSingleton.GetInstance().PRIDALINDataSet.Products.Select("PartNum = '" & vended & "'"))
+        Assert.Equal(1, ReportViewerData.Sql("SELECT COUNT(*) FROM Products WHERE PartNum = @p0", vended))
+        Assert.Equal(0, ReportViewerData.Sql("SELECT COUNT(*) FROM Products WHERE PartNum = @p0", unused))
+    End Sub
+
 End Class
