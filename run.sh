@@ -8,6 +8,8 @@ set -u
 cd "$(dirname "$0")"
 ROOT=$(pwd)
 export LANG=en_US.UTF-8 MONO_IOMAP=all
+# The forms are laid out for Microsoft Sans Serif: fonts.conf maps it to a font of the same widths.
+export FONTCONFIG_FILE=$ROOT/fonts.conf
 DATA=${KEEPERCARE_DATA:-$ROOT/.data}
 SQL_PORT=${KEEPERCARE_SQL_PORT:-11433}
 MAIL_PORT=18081
