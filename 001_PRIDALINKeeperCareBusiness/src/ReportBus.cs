@@ -88,6 +88,9 @@ namespace PRIDALIN.KeeperCare.Business
                                         case "Low Machine Inventory":
                                             returnValue = machineBinBus.SendLowMachineInventoryEmail(iReportNo);
                                             break;
+                                        case "Low Product Inventory":
+                                            returnValue = new ProductBus().SendLowProductInventoryEmail(iReportNo);
+                                            break;
                                         case "Reorder By Product":
                                             returnValue = machineBinBus.SendReorderByProductEmail(iReportNo);
                                             break;

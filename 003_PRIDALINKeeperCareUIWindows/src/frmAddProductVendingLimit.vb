@@ -65,9 +65,9 @@ Public Class frmAddProductVendingLimit
         UserCB.Enabled = False
         UserCB.SelectedItem = Nothing
         LimitAmountTB.Enabled = True
-        LimitAmountTB.Text = Nothing
+        LimitAmountTB.Text = String.Empty
         LimitPeriodTB.Enabled = True
-        LimitPeriodTB.Text = Nothing
+        LimitPeriodTB.Text = String.Empty
         PeriodTypeCB.Enabled = True
         PeriodTypeCB.SelectedItem = Nothing
         ProductsCB.Focus()
@@ -167,9 +167,9 @@ Public Class frmAddProductVendingLimit
         UserCB.Enabled = False
         UserCB.SelectedItem = Nothing
         LimitAmountTB.Enabled = True
-        LimitAmountTB.Text = Nothing
+        LimitAmountTB.Text = String.Empty
         LimitPeriodTB.Enabled = True
-        LimitPeriodTB.Text = Nothing
+        LimitPeriodTB.Text = String.Empty
         PeriodTypeCB.Enabled = True
         ' Binding a DataSource selects the first item. Clearing it forces the user to pick a
         ' period type.

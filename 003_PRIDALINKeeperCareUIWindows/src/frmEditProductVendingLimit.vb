@@ -48,9 +48,9 @@ Public Class frmEditProductVendingLimit
         UserCB.Enabled = False
         UserCB.SelectedItem = Nothing
         LimitAmountTB.Enabled = True
-        LimitAmountTB.Text = Nothing
+        LimitAmountTB.Text = String.Empty
         LimitPeriodTB.Enabled = True
-        LimitPeriodTB.Text = Nothing
+        LimitPeriodTB.Text = String.Empty
         PeriodTypeCB.Enabled = True
         PeriodTypeCB.SelectedItem = Nothing
 

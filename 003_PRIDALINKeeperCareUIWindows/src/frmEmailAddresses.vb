@@ -145,7 +145,7 @@ Public Class frmEmailAddresses
 
     Private Sub AddBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddBtn.Click
         log.DebugFormat("{0} event handler fired.", Reflection.MethodBase.GetCurrentMethod.Name)
-        Dim selected = (From gRow As DataGridViewRow In AvailableEmailsDGV.SelectedRows Where Not gRow.IsNewRow).ToList()
+        Dim selected = (From gRow As DataGridViewRow In AvailableEmailsDGV.SelectedRows Where Not gRow.IsNewRow AndAlso Not CType(gRow.DataBoundItem, DataRowView).IsNew).ToList()
         If selected.Count > 0 Then
             For Each gRow As DataGridViewRow In selected
                 Dim reportEmailsRow As Domain.PRIDALINDataSet.ReportEmailsRow = pridalinDSSingleton.PRIDALINDataSet.ReportEmails.NewReportEmailsRow()

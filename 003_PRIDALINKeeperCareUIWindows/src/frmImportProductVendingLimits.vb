@@ -422,19 +422,6 @@ Public Class frmImportProductVendingLimits
 
                 Next
 
-                myString = "Select * from Users where Name = @Name"
-                myCommand = New SqlCommand(myString, myConnection)
-                myCommand.Parameters.AddWithValue("@Name", CurrentRecord(5))
-
-                myDataReader = myCommand.ExecuteReader
-
-                While myDataReader.Read
-                    UserNo = myDataReader("UserNo")
-                    UserExists = True
-                End While
-
-                myDataReader.Close()
-
             End If
 
             '$A Query ProductVendingLimits

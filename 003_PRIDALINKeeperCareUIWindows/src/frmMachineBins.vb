@@ -827,7 +827,7 @@ Public Class frmMachineBins
         Dim binNo = binNoStart
         For Each row As DataRow In pridalinDSSingleton.PRIDALINDataSet.MachineBins.Rows
             If binNo > binNoEnd Then Exit For
-            If row("Bin") = binNo Then
+            If row("Bin") = binNo And row("MachineNo") = currentMachineNo Then
                 'Delete all rows for the selected module
                 row.Delete()
                 binNo += 1

@@ -319,6 +319,7 @@ Public Class frmProducts
             MessageBox.Show(msg, "ERROR", MessageBoxButtons.OK)
             dbConnection.Close()
             transactionCount = 1
+            e.Cancel = True
             Return
          End Try
 

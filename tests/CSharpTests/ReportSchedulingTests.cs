@@ -10,17 +10,17 @@ namespace PRIDALIN.KeeperCare.CSharpTests
 {
     /// <summary>
     /// The scheduling rules the report service's job rests on, through ReportBus.SendAutoReports.
-    /// Each test makes its own weekly "Bin Inventory" report with its own recipient, so only that
-    /// report can send the message it looks for.
+    /// Each test makes its own weekly report (a "Bin Inventory" unless it names another) with its own
+    /// recipient, so only that report can send the message it looks for.
     /// </summary>
     public class ReportSchedulingTests
     {
-        private static ReportMail Schedule(bool autoEnable, DateTime nextRunDT)
+        private static ReportMail Schedule(bool autoEnable, DateTime nextRunDT, string name = "Bin Inventory")
         {
             ReportMail mail = new ReportMail(csv: false, xls: false);
-            ReportMail.Sql("UPDATE Reports SET AutoEnable = @p0, Name = 'Bin Inventory', NextRunDT = @p1, FrequencyNo = " +
+            ReportMail.Sql("UPDATE Reports SET AutoEnable = @p0, Name = @p3, NextRunDT = @p1, FrequencyNo = " +
                 "(SELECT v.AttributeValueNo FROM AttributeValues v JOIN Attributes a ON a.AttributeNo = v.AttributeNo " +
-                "WHERE a.Name = 'Report Frequency' AND v.Value = 'Weekly') WHERE ReportNo = @p2", autoEnable, nextRunDT, mail.ReportNo);
+                "WHERE a.Name = 'Report Frequency' AND v.Value = 'Weekly') WHERE ReportNo = @p2", autoEnable, nextRunDT, mail.ReportNo, name);
             return mail;
         }
 
@@ -42,15 +42,17 @@ namespace PRIDALIN.KeeperCare.CSharpTests
             return value.AddTicks(-(value.Ticks % TimeSpan.TicksPerSecond));
         }
 
-        [Fact]
-        public void DueReportIsSentAndMovedOnByItsFrequency()
+        [Theory]
+        [InlineData("Bin Inventory", "Machine Bin Inventory Report")]
+        [InlineData("Low Product Inventory", "Low Product Inventory Report")]
+        public void DueReportIsSentAndMovedOnByItsFrequency(string name, string title)
         {
             DateTime due = WholeSecondsFromNow(-1);
-            ReportMail mail = Schedule(true, due);
+            ReportMail mail = Schedule(true, due, name);
 
             new ReportBus().SendAutoReports();
 
-            Assert.Contains("Machine Bin Inventory Report", File.ReadAllText(Path.Combine(mail.Message(), "message.txt")));
+            Assert.Contains(title, File.ReadAllText(Path.Combine(mail.Message(), "message.txt")));
             Assert.Equal(due.AddDays(7), NextRunDT(mail));
         }
 

@@ -8,7 +8,7 @@ Imports PRIDALIN.KeeperCare.UI.Windows
 Public Class GridNewRowTests
 
     ''' <summary>Shows the form, types each (column, text) pair into the grid's new row, then leaves the row for the next new one.</summary>
-    Private Shared Sub AddByTyping(ByVal form As Form, ByVal gridName As String, ParamArray ByVal cells() As String)
+    Friend Shared Sub AddByTyping(ByVal form As Form, ByVal gridName As String, ParamArray ByVal cells() As String)
         Using form
             form.Show()
             Dim grid = CType(form.Controls.Find(gridName, True)(0), DataGridView)
