@@ -8,7 +8,8 @@ Imports System.Reflection
 ''' raises CellValidated before it stores the edited value, and when the new row is entered it
 ''' cancels the item it has just added (the row is lost, an ArgumentOutOfRangeException follows, or
 ''' a second item is added). Under Mono this class adds the new row's item itself and, when a row
-''' is left, validates and ends its edit as .NET does.
+''' is left, validates and ends its edit as .NET does. It also keeps a row's edits in its item until
+''' the row is left, and parses a cell's text as .NET does (TextBoxCell, ComboBoxCell).
 ''' </summary>
 Public Class BoundDataGridView
     Inherits DataGridView
@@ -57,6 +58,73 @@ Public Class BoundDataGridView
         End Try
         editedRow = Nothing
     End Sub
+
+    ''' <summary>
+    ''' As on .NET, an existing row's edits stay in its item until the row is left. Mono stores each
+    ''' cell in the list at once: where that moves the row in a sorted list, Mono's grid, still
+    ''' editing, stores the value once more in the row that took its place.
+    ''' </summary>
+    Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+        MyBase.OnCellBeginEdit(e)
+        If Not onMono OrElse e.Cancel OrElse Items Is Nothing OrElse e.RowIndex < 0 OrElse e.RowIndex >= Items.Count Then Return
+        Dim item As DataRowView = TryCast(Items.List(e.RowIndex), DataRowView)
+        If item IsNot Nothing AndAlso Not item.IsNew Then item.BeginEdit()
+    End Sub
+
+    Protected Overrides Function CreateColumnsInstance() As DataGridViewColumnCollection
+        If onMono Then Return New ColumnCollection(Me)
+        Return MyBase.CreateColumnsInstance()
+    End Function
+
+    ''' <summary>Under Mono, the text and combo cells of each column added parse their text as .NET does.</summary>
+    Private Class ColumnCollection
+        Inherits DataGridViewColumnCollection
+
+        Public Sub New(ByVal grid As DataGridView)
+            MyBase.New(grid)
+        End Sub
+
+        Public Overrides Function Add(ByVal column As DataGridViewColumn) As Integer
+            Dim template As DataGridViewCell = column.CellTemplate
+            Dim cell As DataGridViewCell = Nothing
+            If template IsNot Nothing AndAlso template.GetType() Is GetType(DataGridViewTextBoxCell) Then cell = New TextBoxCell()
+            If template IsNot Nothing AndAlso template.GetType() Is GetType(DataGridViewComboBoxCell) Then cell = New ComboBoxCell()
+            If cell IsNot Nothing Then
+                ' The new cell takes every setting of the column's cell (data source, members, length, style).
+                Dim type As Type = template.GetType()
+                Do While type IsNot Nothing
+                    For Each field As FieldInfo In type.GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+                        field.SetValue(cell, field.GetValue(template))
+                    Next
+                    type = type.BaseType
+                Loop
+                column.CellTemplate = cell
+            End If
+            Return MyBase.Add(column)
+        End Function
+    End Class
+
+    ''' <summary>Mono stores a cleared cell's '' where .NET stores the column's null (DataSourceNullValue).</summary>
+    Private Class TextBoxCell
+        Inherits DataGridViewTextBoxCell
+
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As TypeConverter, ByVal valueTypeConverter As TypeConverter) As Object
+            If Equals(formattedValue, cellStyle.NullValue) Then Return cellStyle.DataSourceNullValue
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
+    End Class
+
+    ''' <summary>Mono parses the text of the item chosen in a lookup combo as its value; .NET takes the item's ValueMember.</summary>
+    Private Class ComboBoxCell
+        Inherits DataGridViewComboBoxCell
+
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As TypeConverter, ByVal valueTypeConverter As TypeConverter) As Object
+            Dim combo As ComboBox = TryCast(DataGridView.EditingControl, ComboBox)
+            If DataSource IsNot Nothing AndAlso IsInEditMode AndAlso combo IsNot Nothing AndAlso combo.SelectedIndex >= 0 Then Return combo.SelectedValue
+            If Equals(formattedValue, cellStyle.NullValue) Then Return cellStyle.DataSourceNullValue
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
+    End Class
 
     ''' <summary>Mono deletes the selected rows on the Delete key without UserDeletingRow and UserDeletedRow; this raises them as .NET does.</summary>
     Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean

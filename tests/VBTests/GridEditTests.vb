@@ -1,0 +1,48 @@
+Imports System.Windows.Forms
+Imports PRIDALIN.KeeperCare.UI.Windows
+
+''' <summary>
+''' Editing existing rows of the forms' grids, as the user does: a cell is edited, then its row is
+''' left, which saves the row through the form's RowValidated.
+''' </summary>
+Public Class GridEditTests
+
+    ''' <summary>Shows the form, sets the cell of the row whose key column holds key through the cell's editing control, then leaves the row.</summary>
+    Private Shared Sub Edit(ByVal form As Form, ByVal gridName As String, ByVal keyColumn As String, ByVal key As Object, ByVal column As String, ByVal setEditor As Action(Of Control))
+        Using form
+            Dim closer As New Timer With {.Interval = 200}
+            ' A message box (a DataError's) would wait for the user: close it.
+            AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().DeclaringType Is GetType(MessageBox))?.Close()
+            closer.Start()
+            form.Show()
+            Dim grid = CType(form.Controls.Find(gridName, True)(0), DataGridView)
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) key.Equals(r.Cells(keyColumn).Value)).Cells(column)
+            grid.BeginEdit(True)
+            setEditor(grid.EditingControl)
+            grid.CurrentCell = grid.Rows(If(grid.CurrentCell.RowIndex = 0, 1, 0)).Cells(column)
+            closer.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RenamingAProductInTheGridSortedByPartNumberChangesOnlyThatProduct()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 12)
+        For Each partNum In {"A" & tag, "B" & tag}
+            ReportViewerData.Sql("INSERT INTO Products (Active, IsEditable, PartNum, Description, PackageQty, Price, CurrentQty, MinQty, OrderQty, LastModified) " &
+                "VALUES (1, 1, @p0, 'sort test', 1, 1, 0, 0, 1, @p1)", partNum, Now)
+        Next
+        Edit(New frmProducts, "ProductsDGV", "PartNumDGVC", "A" & tag, "PartNumDGVC", Sub(editor) editor.Text = "C" & tag)
+        Assert.Equal(1, ReportViewerData.Sql("SELECT COUNT(*) FROM Products WHERE PartNum = @p0", "B" & tag))
+        Assert.Equal(1, ReportViewerData.Sql("SELECT COUNT(*) FROM Products WHERE PartNum = @p0", "C" & tag))
+    End Sub
+
+    <Fact>
+    Public Sub FrequencyChosenInAReportsRowIsSavedAsItsValue()
+        Dim reportNo = ReportViewerData.Sql("INSERT INTO Reports (AutoEnable, Name, LastModified, attachmentXLS, attachmentCSV) " &
+            "OUTPUT inserted.ReportNo VALUES (0, 'Bin Inventory', @p0, 0, 0)", Now)
+        Edit(New frmReports, "ReportsDGV", "ReportNoDGVC", reportNo, "FreqNoDGVC", Sub(editor) CType(editor, ComboBox).SelectedIndex = CType(editor, ComboBox).FindStringExact("Weekly"))
+        Assert.Equal(ReportViewerData.Sql("SELECT v.AttributeValueNo FROM AttributeValues v JOIN Attributes a ON a.AttributeNo = v.AttributeNo " &
+            "WHERE a.Name = 'Report Frequency' AND v.Value = 'Weekly'"), ReportViewerData.Sql("SELECT FrequencyNo FROM Reports WHERE ReportNo = @p0", reportNo))
+    End Sub
+
+End Class
