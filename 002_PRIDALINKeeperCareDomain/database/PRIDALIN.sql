@@ -16,7 +16,9 @@ CREATE TABLE dbo.AttributeValues (
     ValueType varchar(20) NOT NULL,
     ParentAttributeValueNo int NULL,
     ParentEligible bit NOT NULL,
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_Attributes_AttributeValues FOREIGN KEY (AttributeNo) REFERENCES dbo.Attributes (AttributeNo),
+    CONSTRAINT FK_AttributeValues_AttributeValues_ParentAttributeNo FOREIGN KEY (ParentAttributeValueNo) REFERENCES dbo.AttributeValues (AttributeValueNo)
 );
 
 CREATE TABLE dbo.Vendors (
@@ -39,7 +41,8 @@ CREATE TABLE dbo.Products (
     CurrentQty int NOT NULL DEFAULT (0),
     MinQty int NOT NULL DEFAULT (0),
     OrderQty int NOT NULL,
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_Vendors_Products FOREIGN KEY (VendorNo) REFERENCES dbo.Vendors (VendorNo)
 );
 
 CREATE TABLE dbo.Cards (
@@ -58,7 +61,9 @@ CREATE TABLE dbo.Users (
     Id varchar(50) NULL,
     DeptNo int NULL,
     LastModified datetime NOT NULL,
-    Supervisor bit NOT NULL DEFAULT (0)
+    Supervisor bit NOT NULL DEFAULT (0),
+    CONSTRAINT FK_Cards_Users FOREIGN KEY (CardNo) REFERENCES dbo.Cards (CardNo),
+    CONSTRAINT FK_AttributeValues_Users_DeptNo FOREIGN KEY (DeptNo) REFERENCES dbo.AttributeValues (AttributeValueNo)
 );
 
 CREATE TABLE dbo.Groups (
@@ -85,7 +90,9 @@ CREATE TABLE dbo.Machines (
     Firmware varchar(50) NULL,
     LastModified datetime NOT NULL,
     MachineType varchar(50) NOT NULL,
-    PreviousMachineType varchar(50) NOT NULL
+    PreviousMachineType varchar(50) NOT NULL,
+    CONSTRAINT FK_AttributeValues_Machines_LocationNo FOREIGN KEY (LocationNo) REFERENCES dbo.AttributeValues (AttributeValueNo),
+    CONSTRAINT FK_AttributeValues_Machines_StatusNo FOREIGN KEY (StatusNo) REFERENCES dbo.AttributeValues (AttributeValueNo)
 );
 
 CREATE TABLE dbo.MachineBins (
@@ -101,14 +108,18 @@ CREATE TABLE dbo.MachineBins (
     LimitVending bit NOT NULL,
     GroupNo int NOT NULL,
     ItemPerDay int NOT NULL,
-    ItemPerWeek int NOT NULL
+    ItemPerWeek int NOT NULL,
+    CONSTRAINT FK_Machine_MachineBins FOREIGN KEY (MachineNo) REFERENCES dbo.Machines (MachineNo),
+    CONSTRAINT FK_Products_MachineBins FOREIGN KEY (ProductNo) REFERENCES dbo.Products (ProductNo)
 );
 
 CREATE TABLE dbo.MachineCards (
     MachineCardNo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     MachineNo int NOT NULL,
     CardNo int NOT NULL,
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_Machines_MachineCards FOREIGN KEY (MachineNo) REFERENCES dbo.Machines (MachineNo),
+    CONSTRAINT FK_Cards_MachineCards FOREIGN KEY (CardNo) REFERENCES dbo.Cards (CardNo)
 );
 
 CREATE TABLE dbo.MachineSettings (
@@ -116,7 +127,9 @@ CREATE TABLE dbo.MachineSettings (
     MachineNo int NOT NULL,
     AttributeValueNo int NOT NULL,
     Value varchar(255) NULL,
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_Machines_MachineSettings FOREIGN KEY (MachineNo) REFERENCES dbo.Machines (MachineNo),
+    CONSTRAINT FK_AttributeValues_MachineSettings FOREIGN KEY (AttributeValueNo) REFERENCES dbo.AttributeValues (AttributeValueNo)
 );
 
 CREATE TABLE dbo.MachineKits (
@@ -145,7 +158,8 @@ CREATE TABLE dbo.ProductVendingLimits (
     LimitPeriod int NOT NULL,
     LimitAmount int NOT NULL,
     Active bit NOT NULL DEFAULT (1),
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_ProductVendingLimits_Products FOREIGN KEY (ProductNo) REFERENCES dbo.Products (ProductNo)
 );
 
 CREATE TABLE dbo.Jobs (
@@ -154,7 +168,8 @@ CREATE TABLE dbo.Jobs (
     LocationNo int NULL,
     Job varchar(50) NOT NULL,
     Description varchar(50) NULL,
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_AttributeValues_Jobs_LocationNo FOREIGN KEY (LocationNo) REFERENCES dbo.AttributeValues (AttributeValueNo)
 );
 
 CREATE TABLE dbo.Transactions (
@@ -165,14 +180,19 @@ CREATE TABLE dbo.Transactions (
     Bin int NOT NULL,
     ProductNo int NOT NULL,
     Quantity int NOT NULL,
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_Machines_Transactions FOREIGN KEY (MachineNo) REFERENCES dbo.Machines (MachineNo),
+    CONSTRAINT FK_Cards_Transactions FOREIGN KEY (CardNo) REFERENCES dbo.Cards (CardNo),
+    CONSTRAINT FK_Products_Transactions FOREIGN KEY (ProductNo) REFERENCES dbo.Products (ProductNo)
 );
 
 CREATE TABLE dbo.TransactionJobs (
     TransactionJobNo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     TransactionNo int NOT NULL,
     JobNo int NOT NULL,
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_Transactions_TransactionJobs FOREIGN KEY (TransactionNo) REFERENCES dbo.Transactions (TransactionNo),
+    CONSTRAINT FK_Jobs_TransactionJobs FOREIGN KEY (JobNo) REFERENCES dbo.Jobs (JobNo)
 );
 
 CREATE TABLE dbo.Security (
@@ -183,7 +203,8 @@ CREATE TABLE dbo.Security (
     Password varchar(50) NOT NULL,
     FirstName varchar(50) NULL,
     LastName varchar(50) NULL,
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_AttributeValues_Security FOREIGN KEY (RoleNo) REFERENCES dbo.AttributeValues (AttributeValueNo)
 );
 
 CREATE TABLE dbo.Reports (
@@ -194,7 +215,8 @@ CREATE TABLE dbo.Reports (
     NextRunDT datetime NULL,
     LastModified datetime NOT NULL,
     attachmentXLS bit NOT NULL DEFAULT (0),
-    attachmentCSV bit NOT NULL DEFAULT (0)
+    attachmentCSV bit NOT NULL DEFAULT (0),
+    CONSTRAINT FK_AttributeValues_Reports FOREIGN KEY (FrequencyNo) REFERENCES dbo.AttributeValues (AttributeValueNo)
 );
 
 CREATE TABLE dbo.EmailAddresses (
@@ -207,7 +229,9 @@ CREATE TABLE dbo.ReportEmails (
     ReportEmailNo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     ReportNo int NOT NULL,
     EmailAddressNo int NOT NULL,
-    LastModified datetime NOT NULL
+    LastModified datetime NOT NULL,
+    CONSTRAINT FK_Reports_ReportEmails FOREIGN KEY (ReportNo) REFERENCES dbo.Reports (ReportNo),
+    CONSTRAINT FK_EmailAddresses_ReportEmails FOREIGN KEY (EmailAddressNo) REFERENCES dbo.EmailAddresses (EmailAddressNo)
 );
 GO
 

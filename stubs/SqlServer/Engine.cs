@@ -1,6 +1,7 @@
 // SQL Server stand-in (stubs/SqlServer): runs T-SQL batches and stored procedures on one SQLite
 // database (Microsoft.Data.Sqlite). Procedures from CREATE PROCEDURE are kept in the table
-// __procedures; SCOPE_IDENTITY() is the key of the batch's last INSERT.
+// __procedures; SCOPE_IDENTITY() is the key of the batch's last INSERT. Foreign keys are
+// enforced; a statement that breaks one fails with SQL Server's error 547.
 using System.Globalization;
 using Microsoft.Data.Sqlite;
 
@@ -38,7 +39,7 @@ namespace SqlServerStandIn
             db.Open();
             db.CreateFunction("tsql_left", (string s, long n) => s?.Substring(0, (int)Math.Min(Math.Max(n, 0), s.Length)));
             db.CreateFunction("getdate", () => Values.Iso(DateTime.Now), isDeterministic: false);
-            Exec("PRAGMA journal_mode=WAL; PRAGMA synchronous=NORMAL;" +
+            Exec("PRAGMA journal_mode=WAL; PRAGMA synchronous=NORMAL; PRAGMA foreign_keys=ON;" +
                  "CREATE TABLE IF NOT EXISTS __procedures (name TEXT PRIMARY KEY COLLATE NOCASE, params TEXT, body TEXT)");
             LoadColumns();
         }
@@ -142,8 +143,32 @@ namespace SqlServerStandIn
                 }
                 if (verb == "INSERT") scopeIdentity = (long)Scalar("SELECT last_insert_rowid()");
             }
+            catch (SqliteException e) when (e.SqliteExtendedErrorCode == 787) { throw ForeignKeyError(cmd, verb, e); }
             catch (SqliteException e) { throw Map(e); }
             return res;
+        }
+
+        /// <summary>SQLite does not say which foreign key failed: the statement runs again with the
+        /// keys deferred, foreign_key_check finds the broken one, and all is rolled back. The error
+        /// names it as SQL Server does, by the constraint name in the table's CREATE TABLE.</summary>
+        SqlError ForeignKeyError(SqliteCommand cmd, string verb, SqliteException e)
+        {
+            Exec("SAVEPOINT fk; PRAGMA defer_foreign_keys=ON");
+            try
+            {
+                cmd.ExecuteNonQuery();
+                using var check = db.CreateCommand();
+                check.CommandText = "SELECT c.\"table\", k.\"from\", k.\"table\", k.\"to\", m.sql FROM pragma_foreign_key_check AS c " +
+                    "JOIN pragma_foreign_key_list(c.\"table\") AS k ON k.id = c.fkid JOIN sqlite_master AS m ON m.name = c.\"table\" LIMIT 1";
+                using var r = check.ExecuteReader();
+                if (!r.Read()) return Map(e);
+                var name = System.Text.RegularExpressions.Regex.Match(r.GetString(4), @"CONSTRAINT\s+(\w+)\s+FOREIGN\s+KEY\s*\(\s*" + r.GetString(1) + @"\s*\)",
+                    System.Text.RegularExpressions.RegexOptions.IgnoreCase).Groups[1].Value;
+                return verb == "DELETE"
+                    ? new SqlError(547, $"The DELETE statement conflicted with the REFERENCE constraint \"{name}\". The conflict occurred in database \"PRIDALIN\", table \"dbo.{r.GetString(0)}\", column '{r.GetString(1)}'.")
+                    : new SqlError(547, $"The {verb} statement conflicted with the FOREIGN KEY constraint \"{name}\". The conflict occurred in database \"PRIDALIN\", table \"dbo.{r.GetString(2)}\", column '{r.GetString(3)}'.");
+            }
+            finally { Exec("ROLLBACK TO fk; RELEASE fk; PRAGMA defer_foreign_keys=OFF"); }
         }
 
         static void ReadRows(SqliteDataReader r, Result res)
@@ -195,7 +220,7 @@ namespace SqlServerStandIn
         static SqlError Map(SqliteException e)
         {
             string m = e.Message;
-            int number = m.Contains("UNIQUE constraint") ? 2627 : m.Contains("NOT NULL constraint") ? 515
+            int number = m.Contains("UNIQUE constraint") ? 2627 : m.Contains("NOT NULL constraint") ? 515 : m.Contains("FOREIGN KEY constraint") ? 547
                 : m.Contains("no such table") ? 208 : m.Contains("no such column") ? 207
                 : m.Contains("syntax error") ? 102 : 50000;
             return new SqlError(number, m);

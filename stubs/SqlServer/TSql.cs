@@ -1,7 +1,8 @@
 // SQL Server stand-in (stubs/SqlServer): turns the T-SQL the project uses into SQLite SQL.
 // Handled: [brackets] and dbo., TOP n, LEFT(), + between strings, SCOPE_IDENTITY(),
 // OUTPUT inserted.X, case-insensitive @parameters, 'True'/'False' and date strings
-// compared with bit and datetime columns, and the CREATE TABLE forms of the schema script.
+// compared with bit and datetime columns, and the CREATE TABLE forms of the schema script
+// (with their foreign keys).
 using System.Globalization;
 using System.Text;
 
@@ -239,7 +240,8 @@ namespace SqlServerStandIn
         }
 
         /// <summary>CREATE TABLE in the schema's T-SQL form: int IDENTITY(1,1) ... PRIMARY KEY becomes
-        /// an AUTOINCREMENT rowid key; string columns compare case-insensitively.</summary>
+        /// an AUTOINCREMENT rowid key; string columns compare case-insensitively; CONSTRAINT name
+        /// FOREIGN KEY (column) REFERENCES table (key) keeps its names as written.</summary>
         public static string CreateTable(List<Tok> toks)
         {
             var s = Sig(toks);
@@ -267,7 +269,8 @@ namespace SqlServerStandIn
                     i++;
                     continue;
                 }
-                sb.Append(t.Type == T.Ident && depth == 1 && i > 0 && !s[i - 1].Is(",") && !s[i - 1].Is("(") ? t.Text.ToLowerInvariant() : t.Text).Append(' ');
+                bool named = i == 0 || new[] { ",", "(", "CONSTRAINT", "REFERENCES" }.Any(w => s[i - 1].Is(w));
+                sb.Append(t.Type == T.Ident && depth == 1 && !named ? t.Text.ToLowerInvariant() : t.Text).Append(' ');
                 if (identity && t.Is("KEY")) sb.Append("AUTOINCREMENT ");
                 if (depth == 1 && IsStringType(t) && i > 0 && !s[i - 1].Is(",") && !s[i - 1].Is("("))
                 {

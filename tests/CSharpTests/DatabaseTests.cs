@@ -1,6 +1,9 @@
 using System;
+using System.Collections.Generic;
 using System.Data;
+using System.Data.SqlClient;
 using System.Linq;
+using PRIDALIN.KeeperCare.Business;
 using PRIDALIN.KeeperCare.Domain;
 using PRIDALIN.KeeperCare.Domain.PRIDALINDataSetTableAdapters;
 using Xunit;
@@ -10,7 +13,8 @@ namespace PRIDALIN.KeeperCare.CSharpTests
     /// <summary>
     /// The database as PRIDALINDataSetSingleton uses it (through the SQL Server stand-in started by
     /// run.sh): rows saved by the table adapters get the database's keys, a vend is recorded against
-    /// them, and a row changed by someone else since it was read is not overwritten.
+    /// them, a row changed by someone else since it was read is not overwritten, and a location
+    /// with a child is not deleted.
     /// </summary>
     public class DatabaseTests
     {
@@ -109,6 +113,19 @@ namespace PRIDALIN.KeeperCare.CSharpTests
             Assert.Throws<DBConcurrencyException>(() => singleton.Update_Cards());
             card.RejectChanges();
             Assert.Equal("2222", cards.GetData().Single(c => c.CardNo == card.CardNo).PIN);
+        }
+
+        [Fact]
+        public void LocationWithAChildIsNotDeleted()
+        {
+            singleton.Fill_All();
+            var bus = new AttributeValueBus();
+            string customer = bus.GetAttributeValue("Customer Name");
+            bus.AddOrUpdateLocation("New Node", tag, new List<string> { tag, customer });
+            bus.AddOrUpdateLocation("New Node", tag + "C", new List<string> { tag + "C", tag, customer });
+
+            Assert.Equal(547, Assert.Throws<SqlException>(() => bus.DeleteLocation(new List<string> { tag, customer })).Number);
+            Assert.Equal(2, ReportMail.Sql("SELECT COUNT(*) FROM AttributeValues WHERE Value = @p0 OR Value = @p1", tag, tag + "C"));
         }
     }
 }
