@@ -254,13 +254,14 @@ AS
 SELECT * FROM dbo.BinInventory ORDER BY MachinesId, MachineBinsBin;
 GO
 
--- Bins holding fewer than their minimum.
+-- Bins with a product (not the 'Empty' product 1) holding fewer than their minimum.
 CREATE PROCEDURE dbo.usp_GetLowBinInventory
 AS
-SELECT * FROM dbo.BinInventory WHERE MachineBinsCurrentQty < MachineBinsMinQty ORDER BY MachinesId, MachineBinsBin;
+SELECT * FROM dbo.BinInventory WHERE MachineBinsCurrentQty < MachineBinsMinQty AND ProductNo <> 1 ORDER BY MachinesId, MachineBinsBin;
 GO
 
--- The bins of each product whose total in a machine is below the machine's total minimum.
+-- The bins of each product (not the 'Empty' product 1) whose total in a machine is below the
+-- machine's total minimum.
 CREATE PROCEDURE dbo.usp_GetLowMachineInventory
 AS
 SELECT BinInventory.*, Totals.MinQtyTotal AS MachineBinsMinQtyTotal, Totals.CurrentQtyTotal AS MachineBinsCurrentQtyTotal
@@ -268,7 +269,7 @@ FROM dbo.BinInventory
 INNER JOIN (SELECT MachineNo, ProductNo, SUM(MinQty) AS MinQtyTotal, SUM(CurrentQty) AS CurrentQtyTotal
             FROM dbo.MachineBins GROUP BY MachineNo, ProductNo) AS Totals
         ON Totals.MachineNo = BinInventory.MachineNo AND Totals.ProductNo = BinInventory.ProductNo
-WHERE Totals.CurrentQtyTotal < Totals.MinQtyTotal
+WHERE Totals.CurrentQtyTotal < Totals.MinQtyTotal AND BinInventory.ProductNo <> 1
 ORDER BY MachinesId, ProductsPartNum, MachineBinsBin;
 GO
 
