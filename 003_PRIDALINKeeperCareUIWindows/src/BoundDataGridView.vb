@@ -58,7 +58,8 @@ Public Class BoundDataGridView
         editedRow = Nothing
     End Sub
 
-    ''' <summary>Mono deletes the selected rows on the Delete key without UserDeletingRow and UserDeletedRow; this raises them as .NET does.</summary>
+    ''' <summary>Mono deletes the selected rows on the Delete key without UserDeletingRow and UserDeletedRow, and lets a
+    ''' delete that the data refuses escape; this raises them, and DataError in the RowDeletion context, as .NET does.</summary>
     Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
         If Not onMono OrElse e.KeyData <> Keys.Delete OrElse Not AllowUserToDeleteRows Then Return MyBase.ProcessDataGridViewKey(e)
         Dim deleted As New List(Of DataGridViewRow)
@@ -70,6 +71,9 @@ Public Class BoundDataGridView
         busy = True
         Try
             MyBase.ProcessDataGridViewKey(e)
+        Catch ex As Exception
+            OnDataError(False, New DataGridViewDataErrorEventArgs(ex, -1, CurrentCellAddress.Y, DataGridViewDataErrorContexts.RowDeletion))
+            Return True
         Finally
             busy = False
         End Try

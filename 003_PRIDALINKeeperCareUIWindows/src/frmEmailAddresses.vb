@@ -13,6 +13,7 @@ Public Class frmEmailAddresses
     Private availableEmailsBS, recipientsBS As BindingSource
     Private formLoaded As Boolean = False
     Private isRowDirty As Boolean = False
+    Private Const cannotDeleteMsg As String = "Sorry, cannot delete this email address.  It may still receive another report."
 
 #Region "DGV Column creation"
     ''' <summary>
@@ -98,7 +99,12 @@ Public Class frmEmailAddresses
 #Region "AvailableEmailsDGV"
     Private Sub AvailableEmailsDGV_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles AvailableEmailsDGV.DataError
         log.DebugFormat("{0} event handler fired.", Reflection.MethodBase.GetCurrentMethod.Name)
-        MessageBox.Show("Sorry, unable to complete this action.  Make sure that all required fields are filled.", "ERROR", MessageBoxButtons.OK)
+        ' The data set refuses to delete an address that a report is still linked to.
+        If e.Context = DataGridViewDataErrorContexts.RowDeletion Then
+            MessageBox.Show(cannotDeleteMsg, "ERROR", MessageBoxButtons.OK)
+        Else
+            MessageBox.Show("Sorry, unable to complete this action.  Make sure that all required fields are filled.", "ERROR", MessageBoxButtons.OK)
+        End If
     End Sub
 
     Private Sub AvailableEmailsDGV_DefaultValuesNeeded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles AvailableEmailsDGV.DefaultValuesNeeded
@@ -125,7 +131,7 @@ Public Class frmEmailAddresses
 
     Private Sub AvailableEmailsDGV_RowsRemoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles AvailableEmailsDGV.RowsRemoved
         If formLoaded AndAlso Me.pridalinDSSingleton.PRIDALINDataSet.EmailAddresses.GetChanges(DataRowState.Deleted) IsNot Nothing Then
-            SaveEmailAddresses("Sorry, cannot delete this email address.  It may still receive another report.")
+            SaveEmailAddresses(cannotDeleteMsg)
         End If
     End Sub
 
