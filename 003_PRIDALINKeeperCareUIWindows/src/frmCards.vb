@@ -388,7 +388,7 @@ Public Class frmCards
                 ' selected row.
                 Dim machineCardRow As Domain.PRIDALINDataSet.MachineCardsRow = CType(Me.pridalinDSSingleton.PRIDALINDataSet.MachineCards.Select(expression)(0), Domain.PRIDALINDataSet.MachineCardsRow)
                 If Not machineCardRow Is Nothing Then
-                    pridalinDSSingleton.PRIDALINDataSet.MachineCards.RemoveMachineCardsRow(machineCardRow)
+                    machineCardRow.Delete()
                 End If
             Next
             ' Rebinds both grids so removed cards return to the available list.
