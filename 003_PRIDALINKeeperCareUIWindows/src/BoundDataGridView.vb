@@ -114,9 +114,20 @@ Public Class BoundDataGridView
         End Function
     End Class
 
-    ''' <summary>Mono parses the text of the item chosen in a lookup combo as its value; .NET takes the item's ValueMember.</summary>
+    ''' <summary>
+    ''' Mono's lookup combo starts at its first item, not at the cell's value, and its text is parsed as
+    ''' the value; .NET shows the cell's item and takes the chosen item's ValueMember.
+    ''' </summary>
     Private Class ComboBoxCell
         Inherits DataGridViewComboBoxCell
+
+        Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
+            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            Dim combo As ComboBox = CType(DataGridView.EditingControl, ComboBox)
+            Dim value As Object = GetValue(rowIndex)
+            If DataSource Is Nothing Then Return
+            If value Is Nothing OrElse IsDBNull(value) Then combo.SelectedIndex = -1 Else combo.SelectedValue = value
+        End Sub
 
         Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As TypeConverter, ByVal valueTypeConverter As TypeConverter) As Object
             Dim combo As ComboBox = TryCast(DataGridView.EditingControl, ComboBox)

@@ -36,13 +36,21 @@ Public Class GridEditTests
         Assert.Equal(1, ReportViewerData.Sql("SELECT COUNT(*) FROM Products WHERE PartNum = @p0", "C" & tag))
     End Sub
 
+    ''' <summary>The Frequency combo opens at the report's Monthly; Weekly is chosen and saved as its AttributeValueNo.</summary>
     <Fact>
     Public Sub FrequencyChosenInAReportsRowIsSavedAsItsValue()
-        Dim reportNo = ReportViewerData.Sql("INSERT INTO Reports (AutoEnable, Name, LastModified, attachmentXLS, attachmentCSV) " &
-            "OUTPUT inserted.ReportNo VALUES (0, 'Bin Inventory', @p0, 0, 0)", Now)
-        Edit(New frmReports, "ReportsDGV", "ReportNoDGVC", reportNo, "FreqNoDGVC", Sub(editor) CType(editor, ComboBox).SelectedIndex = CType(editor, ComboBox).FindStringExact("Weekly"))
-        Assert.Equal(ReportViewerData.Sql("SELECT v.AttributeValueNo FROM AttributeValues v JOIN Attributes a ON a.AttributeNo = v.AttributeNo " &
-            "WHERE a.Name = 'Report Frequency' AND v.Value = 'Weekly'"), ReportViewerData.Sql("SELECT FrequencyNo FROM Reports WHERE ReportNo = @p0", reportNo))
+        Dim frequencyNo = Function(value As String) ReportViewerData.Sql("SELECT v.AttributeValueNo FROM AttributeValues v JOIN Attributes a ON a.AttributeNo = v.AttributeNo " &
+            "WHERE a.Name = 'Report Frequency' AND v.Value = @p0", value)
+        Dim reportNo = ReportViewerData.Sql("INSERT INTO Reports (AutoEnable, Name, LastModified, attachmentXLS, attachmentCSV, FrequencyNo) " &
+            "OUTPUT inserted.ReportNo VALUES (0, 'Bin Inventory', @p0, 0, 0, @p1)", Now, frequencyNo("Monthly"))
+        Dim shown As String = Nothing
+        Edit(New frmReports, "ReportsDGV", "ReportNoDGVC", reportNo, "FreqNoDGVC",
+             Sub(editor)
+                 shown = editor.Text
+                 CType(editor, ComboBox).SelectedIndex = CType(editor, ComboBox).FindStringExact("Weekly")
+             End Sub)
+        Assert.Equal("Monthly", shown)
+        Assert.Equal(frequencyNo("Weekly"), ReportViewerData.Sql("SELECT FrequencyNo FROM Reports WHERE ReportNo = @p0", reportNo))
     End Sub
 
 End Class
