@@ -123,9 +123,9 @@ Public Class BoundDataGridView
 
         Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
             MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            If DataSource Is Nothing Then Return
             Dim combo As ComboBox = CType(DataGridView.EditingControl, ComboBox)
             Dim value As Object = GetValue(rowIndex)
-            If DataSource Is Nothing Then Return
             If value Is Nothing OrElse IsDBNull(value) Then combo.SelectedIndex = -1 Else combo.SelectedValue = value
         End Sub
 
