@@ -178,6 +178,11 @@ namespace PRIDALIN.KeeperCare.Business
                                         parentAttributeValueNo = av.AttributeValueNo;
                                     }
                                 }
+                                else
+                                {
+                                    // the node was never stored: there is nothing to delete
+                                    return;
+                                }
                             }
 
                             // delete it

@@ -127,5 +127,18 @@ namespace PRIDALIN.KeeperCare.CSharpTests
             Assert.Equal(547, Assert.Throws<SqlException>(() => bus.DeleteLocation(new List<string> { tag, customer })).Number);
             Assert.Equal(2, ReportMail.Sql("SELECT COUNT(*) FROM AttributeValues WHERE Value = @p0 OR Value = @p1", tag, tag + "C"));
         }
+
+        [Fact]
+        public void UnstoredNodeDeletesNothing()
+        {
+            singleton.Fill_All();
+            var bus = new AttributeValueBus();
+            string customer = bus.GetAttributeValue("Customer Name");
+            bus.AddOrUpdateLocation("New Node", tag, new List<string> { tag, customer });
+            int count = ReportMail.Sql("SELECT COUNT(*) FROM AttributeValues");
+
+            bus.DeleteLocation(new List<string> { "New Node", tag, customer });
+            Assert.Equal(count, ReportMail.Sql("SELECT COUNT(*) FROM AttributeValues"));
+        }
     }
 }
