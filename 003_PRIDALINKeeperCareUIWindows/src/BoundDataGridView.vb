@@ -3,13 +3,14 @@ Imports System.Reflection
 
 ''' <summary>
 ''' The DataGridView of the grids that add and edit bound rows (products, machines, cards, reports, e-mail
-''' addresses). On .NET it is a plain DataGridView. Mono's DataGridView (6.8) raises neither
-''' DefaultValuesNeeded nor RowValidating/RowValidated, its IsCurrentRowDirty is always False, it
+''' addresses) and of the groups' user lists. On .NET it is a plain DataGridView. Mono's DataGridView
+''' (6.8) raises neither DefaultValuesNeeded nor RowValidating/RowValidated, its IsCurrentRowDirty is always False, it
 ''' raises CellValidated before it stores the edited value, and when the new row is entered it
 ''' cancels the item it has just added (the row is lost, an ArgumentOutOfRangeException follows, or
 ''' a second item is added). Under Mono this class adds the new row's item itself and, when a row
 ''' is left, validates and ends its edit as .NET does. It also keeps a row's edits in its item until
-''' the row is left, and parses a cell's text as .NET does (TextBoxCell, ComboBoxCell).
+''' the row is left, parses a cell's text and shows a lookup cell's item as .NET does (TextBoxCell,
+''' ComboBoxCell).
 ''' </summary>
 Public Class BoundDataGridView
     Inherits DataGridView
@@ -115,11 +116,25 @@ Public Class BoundDataGridView
     End Class
 
     ''' <summary>
-    ''' Mono's lookup combo starts at its first item, not at the cell's value, and its text is parsed as
-    ''' the value; .NET shows the cell's item and takes the chosen item's ValueMember.
+    ''' Mono's lookup combo shows the cell's value, starts at its first item, not at the cell's value,
+    ''' and its text is parsed as the value; .NET shows the DisplayMember of the cell's item and takes
+    ''' the chosen item's ValueMember.
     ''' </summary>
     Private Class ComboBoxCell
         Inherits DataGridViewComboBoxCell
+
+        Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, ByVal valueTypeConverter As TypeConverter, ByVal formattedValueTypeConverter As TypeConverter, ByVal context As DataGridViewDataErrorContexts) As Object
+            If DataSource IsNot Nothing AndAlso value IsNot Nothing AndAlso Not IsDBNull(value) Then
+                For Each item As Object In CType(ListBindingHelper.GetList(DataSource), IEnumerable)
+                    Dim properties As PropertyDescriptorCollection = TypeDescriptor.GetProperties(item)
+                    If properties(ValueMember) IsNot Nothing AndAlso properties(DisplayMember) IsNot Nothing AndAlso Equals(properties(ValueMember).GetValue(item), value) Then
+                        value = properties(DisplayMember).GetValue(item)
+                        Exit For
+                    End If
+                Next
+            End If
+            Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
+        End Function
 
         Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
             MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)

@@ -53,4 +53,19 @@ Public Class GridEditTests
         Assert.Equal(frequencyNo("Weekly"), ReportViewerData.Sql("SELECT FrequencyNo FROM Reports WHERE ReportNo = @p0", reportNo))
     End Sub
 
+    ''' <summary>Groups' Available Users grid shows each user's Name, not the UserNo its lookup cell holds.</summary>
+    <Fact>
+    Public Sub AvailableUsersShowTheirNames()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 12)
+        ReportViewerData.Sql("INSERT INTO Groups (GroupName, LastModified) VALUES (@p0, @p1)", "G" & tag, Now)
+        Dim cardNo = ReportViewerData.Sql("INSERT INTO Cards (Active, Id, PIN, LastModified) OUTPUT inserted.CardNo VALUES (1, @p0, '1234', @p1)", tag, Now)
+        Dim userNo = ReportViewerData.Sql("INSERT INTO Users (Active, Name, CardNo, LastModified, Supervisor) OUTPUT inserted.UserNo VALUES (1, @p0, @p1, @p2, 0)", "U" & tag, cardNo, Now)
+        Using form As New frmGroups
+            form.Show()
+            Dim grid = CType(form.Controls.Find("AvailableUsersDGV", True)(0), DataGridView)
+            Dim row = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) userNo.Equals(r.Cells("UserNoDGVC").Value))
+            Assert.Equal("U" & tag, row.Cells("UserNoDGVC").FormattedValue)
+        End Using
+    End Sub
+
 End Class
