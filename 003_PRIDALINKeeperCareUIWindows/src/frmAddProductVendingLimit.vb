@@ -54,13 +54,18 @@ Public Class frmAddProductVendingLimit
     Private Sub ReturnProductCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetBT.Click
 
         ProductsCB.Enabled = True
+        ' Under Mono a bound list that had a pick moves to its first item when first cleared; a
+        ' second clear empties it.
         ProductsCB.SelectedItem = Nothing
+        ProductsCB.SelectedItem = Nothing
+        MachinesCB.SelectedItem = Nothing
         MachinesCB.SelectedItem = Nothing
         MachinesCB.Enabled = True
         ' Checking Group raises GroupUserRB1_CheckedChanged only if it was unchecked. The lines
         ' below therefore clear and disable UserCB explicitly as well.
         GroupUserRB1.Checked = True
         GroupCB.Enabled = True
+        GroupCB.SelectedItem = Nothing
         GroupCB.SelectedItem = Nothing
         UserCB.Enabled = False
         UserCB.SelectedItem = Nothing
@@ -69,6 +74,7 @@ Public Class frmAddProductVendingLimit
         LimitPeriodTB.Enabled = True
         LimitPeriodTB.Text = String.Empty
         PeriodTypeCB.Enabled = True
+        PeriodTypeCB.SelectedItem = Nothing
         PeriodTypeCB.SelectedItem = Nothing
         ProductsCB.Focus()
 
@@ -394,10 +400,11 @@ Public Class frmAddProductVendingLimit
 
     ''' <summary>
     ''' The two radio handlers are mirror images. Clearing the other combo keeps its SelectedValue
-    ''' empty so Add saves it as 0.
+    ''' empty so Add saves it as 0; it is cleared twice for Mono, as in ReturnProductCancel_Click.
     ''' </summary>
     Private Sub GroupUserRB1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupUserRB1.CheckedChanged
         If GroupUserRB1.Checked Then
+            UserCB.SelectedItem = Nothing
             UserCB.SelectedItem = Nothing
             UserCB.Enabled = False
             GroupCB.Enabled = True
@@ -407,6 +414,7 @@ Public Class frmAddProductVendingLimit
 
     Private Sub GroupUserRB2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupUserRB2.CheckedChanged
         If GroupUserRB2.Checked Then
+            GroupCB.SelectedItem = Nothing
             GroupCB.SelectedItem = Nothing
             GroupCB.Enabled = False
             UserCB.Enabled = True

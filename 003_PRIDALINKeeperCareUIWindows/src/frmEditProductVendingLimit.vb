@@ -493,10 +493,13 @@ Public Class frmEditProductVendingLimit
 
 
     ''' <summary>
-    ''' Clearing the user choice keeps the saved row holding only one of GroupNo and UserNo.
+    ''' Clearing the user choice keeps the saved row holding only one of GroupNo and UserNo. Under
+    ''' Mono a bound list that had a pick moves to its first item when first cleared; a second clear
+    ''' empties it.
     ''' </summary>
     Private Sub GroupUserRB1_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GroupUserRB1.CheckedChanged
         If GroupUserRB1.Checked Then
+            UserCB.SelectedItem = Nothing
             UserCB.SelectedItem = Nothing
             UserCB.Enabled = False
             GroupCB.Enabled = True
@@ -506,6 +509,7 @@ Public Class frmEditProductVendingLimit
     Private Sub GroupUserRB2_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GroupUserRB2.CheckedChanged
         If GroupUserRB2.Checked Then
 
+            GroupCB.SelectedItem = Nothing
             GroupCB.SelectedItem = Nothing
             GroupCB.Enabled = False
             UserCB.Enabled = True
