@@ -19,6 +19,8 @@ Public Class BoundDataGridView
     ' Mono's IsCurrentRowDirty returns this field, which Mono itself never sets.
     Private Shared ReadOnly cellDirtyField As FieldInfo = GetType(DataGridView).GetField("isCurrentCellDirty", BindingFlags.NonPublic Or BindingFlags.Instance)
 
+    ' Mono's own fill of the Fill columns, which it runs on layout only.
+    Private Shared ReadOnly fillColumnsMethod As MethodInfo = GetType(DataGridView).GetMethod("AutoFillColumnsInternal", BindingFlags.NonPublic Or BindingFlags.Instance)
     ' Set while this class adds, ends or cancels an item: the moves that causes pass straight through.
     Private busy As Boolean
     Private settingDefaults As Boolean
@@ -174,6 +176,12 @@ Public Class BoundDataGridView
         deleted.ForEach(Sub(row) OnUserDeletedRow(New DataGridViewRowEventArgs(row)))
         Return True
     End Function
+
+    ''' <summary>As .NET does when a column is hidden, the Fill columns take the width it leaves.</summary>
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        If onMono AndAlso fillColumnsMethod IsNot Nothing Then fillColumnsMethod.Invoke(Me, Nothing)
+        MyBase.OnPaint(e)
+    End Sub
 
     Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
         If Not settingDefaults AndAlso e.RowIndex >= 0 Then editedRow = Rows.SharedRow(e.RowIndex)
