@@ -13,8 +13,8 @@ namespace PRIDALIN.KeeperCare.CSharpTests
     /// <summary>
     /// The database as PRIDALINDataSetSingleton uses it (through the SQL Server stand-in started by
     /// run.sh): rows saved by the table adapters get the database's keys, a vend is recorded against
-    /// them, a row changed by someone else since it was read is not overwritten, and a location
-    /// with a child is not deleted.
+    /// them, a row changed by someone else since it was read is not overwritten, a location with a
+    /// child is not deleted, and deleting a location that was never stored deletes nothing.
     /// </summary>
     public class DatabaseTests
     {

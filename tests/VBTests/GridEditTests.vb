@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports PRIDALIN.KeeperCare.UI.Windows
 
 ''' <summary>
-''' Editing existing rows of the forms' grids, as the user does: a cell is edited, then its row is
-''' left, which saves the row through the form's RowValidated.
+''' Existing rows of the forms' grids, as the user sees and edits them: a cell is edited, then its
+''' row is left, which saves the row through the form's RowValidated.
 ''' </summary>
 Public Class GridEditTests
 
