@@ -143,7 +143,14 @@ Public Class BoundDataGridView
             If DataSource Is Nothing Then Return
             Dim combo As ComboBox = CType(DataGridView.EditingControl, ComboBox)
             Dim value As Object = GetValue(rowIndex)
-            If value Is Nothing OrElse IsDBNull(value) Then combo.SelectedIndex = -1 Else combo.SelectedValue = value
+            If value Is Nothing OrElse IsDBNull(value) Then
+                ' The grid's one editing combo, where it had a pick, moves to its first item when
+                ' first cleared; a second clear empties it.
+                combo.SelectedIndex = -1
+                combo.SelectedIndex = -1
+            Else
+                combo.SelectedValue = value
+            End If
         End Sub
 
         Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As TypeConverter, ByVal valueTypeConverter As TypeConverter) As Object

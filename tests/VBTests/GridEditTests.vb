@@ -53,6 +53,22 @@ Public Class GridEditTests
         Assert.Equal(frequencyNo("Weekly"), ReportViewerData.Sql("SELECT FrequencyNo FROM Reports WHERE ReportNo = @p0", reportNo))
     End Sub
 
+    ''' <summary>After Weekly is chosen in one report's row, opening and ending the edit of another report's empty Frequency saves nothing.</summary>
+    <Fact>
+    Public Sub OpeningAnEmptyFrequencyAfterAChoiceSavesNothing()
+        Dim reportNos = {0, 1}.Select(Function(i) ReportViewerData.Sql("INSERT INTO Reports (AutoEnable, Name, LastModified, attachmentXLS, attachmentCSV) " &
+            "OUTPUT inserted.ReportNo VALUES (0, 'Bin Inventory', @p0, 0, 0)", Now)).ToList()
+        Edit(New frmReports, "ReportsDGV", "ReportNoDGVC", reportNos(0), "FreqNoDGVC",
+             Sub(editor)
+                 Dim combo = CType(editor, ComboBox)
+                 combo.SelectedIndex = combo.FindStringExact("Weekly")
+                 Dim grid = CType(editor, IDataGridViewEditingControl).EditingControlDataGridView
+                 grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) reportNos(1).Equals(r.Cells("ReportNoDGVC").Value)).Cells("FreqNoDGVC")
+                 grid.BeginEdit(True)
+             End Sub)
+        Assert.Equal(1, ReportViewerData.Sql("SELECT COUNT(*) FROM Reports WHERE ReportNo = @p0 AND FrequencyNo IS NULL", reportNos(1)))
+    End Sub
+
     ''' <summary>Groups' Available Users grid shows each user's Name, not the UserNo its lookup cell holds.</summary>
     <Fact>
     Public Sub AvailableUsersShowTheirNames()
