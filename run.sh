@@ -54,10 +54,15 @@ standins() {
 # runs one test assembly under Mono and adds its totals to PASSED/FAILED
 PASSED=0; FAILED=0
 run_tests() {
-  local dll=$1 xml=$DATA/$(basename "$1" .dll).xml; shift
+  local dll=$1 xml=$DATA/$(basename "$1" .dll).xml rc; shift
   rm -f "$xml"
-  # Mono can hang in its shutdown after the runner has written its results: give it a limit.
-  "$@" timeout -k 10 900 mono "$XUNIT" "$dll" -parallel none -noshadow -xml "$xml"
+  # Mono can hang in its shutdown, before or after the runner has written its results: each run has a limit.
+  # Where the limit ends the first run before its results are written, the assembly runs once more, and only that run counts.
+  "$@" timeout -k 10 300 mono "$XUNIT" "$dll" -parallel none -noshadow -xml "$xml"; rc=$?
+  if [ ! -f "$xml" ] && { [ $rc -eq 124 ] || [ $rc -eq 137 ]; }; then
+    echo "$(basename "$dll"): the limit ended its runner before it wrote its results; running it once more" >&2
+    "$@" timeout -k 10 300 mono "$XUNIT" "$dll" -parallel none -noshadow -xml "$xml"
+  fi
   if [ -f "$xml" ]; then
     PASSED=$((PASSED + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
     FAILED=$((FAILED + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9) + $(grep -o 'errors="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
