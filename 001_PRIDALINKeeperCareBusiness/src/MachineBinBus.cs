@@ -108,6 +108,7 @@ namespace PRIDALIN.KeeperCare.Business
 				log.ErrorFormat(logMessage + ": {0}", error);
 
 				myConnectionSQL.Close();
+				return;
 			}
 
 			//Recalc Cur Qt
@@ -702,11 +703,9 @@ namespace PRIDALIN.KeeperCare.Business
 
 					}
 
-					// A part heading is written only when the part number differs from the
-					// previous row. If a new machine starts with the same part number the previous
-					// machine ended on, no part heading and no subtotal are written between the
-					// two groups.
-					if (rdr["ProductsPartNum"].ToString() != hasPartNum)
+					// A part heading is written when the part number differs from the previous
+					// row, and always right after a machine change.
+					if (rdr["ProductsPartNum"].ToString() != hasPartNum || lastSubTotalreset)
 					{
 						// Skipped on the first part (nothing to total yet) and right after a
 						// machine change, which has already written the subtotal.
@@ -1259,7 +1258,7 @@ namespace PRIDALIN.KeeperCare.Business
 
 					}
 
-					if (rdr["ProductsPartNum"].ToString() != hasPartNum)
+					if (rdr["ProductsPartNum"].ToString() != hasPartNum || lastSubTotalreset)
 					{
 						// Skipped for the first part and right after a machine change, which has
 						// already written the subtotal for that group.
