@@ -86,8 +86,8 @@ namespace PRIDALIN.KeeperCare.Business
         {
             try
             {
-                // Reloads all tables before removing this machine's settings. The rows are only
-                // removed from the in-memory table here and are not saved back.
+                // Reloads all tables before removing this machine's settings. The rows are
+                // deleted and the change is saved back.
                 pridalinDataSetSingleton.Fill_All();
 
                 System.String Filter = String.Format("MachineNo = {0}", machineNo);
@@ -97,8 +97,9 @@ namespace PRIDALIN.KeeperCare.Business
                 {
                     foreach (PRIDALINDataSet.MachineSettingsRow msRow in msRows)
                     {
-                        pridalinDataSetSingleton.PRIDALINDataSet.MachineSettings.RemoveMachineSettingsRow(msRow);
+                        msRow.Delete();
                     }
+                    pridalinDataSetSingleton.Update_MachineSettings();
                 }
             }
             catch (System.Exception ex)
