@@ -143,8 +143,8 @@ namespace PRIDALIN.KeeperCare.Business
         public DateTime CalculateNextRunDT(DateTime runDT, string freq)
         {
             DateTime nextRunDT = runDT;
-            // For a frequency that matches no case, the date never changes, so this loop never
-            // ends unless runDT is already in the future.
+            // A frequency that matches no case throws an ArgumentException, since the date
+            // would never change.
             do
             {
                 switch (freq)
@@ -169,6 +169,8 @@ namespace PRIDALIN.KeeperCare.Business
                     case "Yearly":
                         nextRunDT = nextRunDT.AddYears(1);
                         break;
+                    default:
+                        throw new ArgumentException(string.Format("Unknown report frequency '{0}'.", freq), "freq");
                 }
             } while (nextRunDT <= System.DateTime.Now);
             return nextRunDT;
