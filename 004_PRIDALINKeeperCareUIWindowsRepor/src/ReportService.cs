@@ -212,12 +212,13 @@ namespace PRIDALIN.KeeperCare.UI.Windows.ReportService
                 catch (Exception exception)
                 {
                     // Any exception, including a failed database connection in the constructor,
-                    // makes this loop build a new service and try again immediately, with no delay
+                    // makes this loop build a new service and try again after a short pause
                     // between attempts.
                     runAgain = true;
                     log.Error(
                         "***** SERVICE STOPPED ABNORMALLY *****",
                         exception);
+                    Thread.Sleep(2000);
                 }
             }
         }
