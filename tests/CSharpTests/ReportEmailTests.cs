@@ -1,4 +1,5 @@
 using System;
+using System.IO;
 using PRIDALIN.KeeperCare.Business;
 using Xunit;
 
@@ -7,7 +8,8 @@ namespace PRIDALIN.KeeperCare.CSharpTests
     /// <summary>
     /// One test per report e-mail job: a vend of today, the report sent through the e-mail
     /// stand-in, and what reached it. The attachment flags vary so each of EmailBus's three
-    /// Send forms is used.
+    /// Send forms is used. The two reports grouped by machine and part also get the case of a
+    /// machine that starts on the part the one before it ended on.
     /// </summary>
     public class ReportEmailTests
     {
@@ -88,6 +90,28 @@ namespace PRIDALIN.KeeperCare.CSharpTests
         {
             ReportMail mail = new ReportMail(csv: true, xls: true).Vend();
             mail.Check(new MachineBinBus().SendReorderByProductEmail(mail.ReportNo), csv: true, xls: true, rowAfterPart: 1);
+        }
+
+        /// <summary>
+        /// A machine whose first part is the part the machine before it ended on still gets that
+        /// part's heading, so its parts are totalled apart.
+        /// </summary>
+        [Theory]
+        [InlineData(true)]
+        [InlineData(false)]
+        public void PartHeadingAfterMachineChange(bool lowMachineInventory)
+        {
+            ReportMail mail = new ReportMail(csv: false, xls: false).Vend();
+            int machineNo = ReportMail.Sql("INSERT INTO Machines (Active, Id, IP, Port, LastModified, MachineType, PreviousMachineType) " +
+                "OUTPUT inserted.MachineNo VALUES (1, @p0, '127.0.0.1', 15000, @p1, 'Keeper', 'Keeper')", "M" + mail.Tag + "2", DateTime.Now);
+            ReportMail.Sql("INSERT INTO MachineBins (MachineNo, Bin, ProductNo, Capacity, CurrentQty, MinQty, LastModified, GroupVending, LimitVending, GroupNo, ItemPerDay, ItemPerWeek) " +
+                "SELECT @p0, 1, ProductNo, 20, 2, 5, @p1, 0, 0, 0, 0, 0 FROM Products WHERE PartNum = @p2", machineNo, DateTime.Now, mail.Part);
+
+            MachineBinBus machineBinBus = new MachineBinBus();
+            Assert.Equal(0, lowMachineInventory ? machineBinBus.SendLowMachineInventoryEmail(mail.ReportNo) : machineBinBus.SendReorderByProductEmail(mail.ReportNo));
+
+            string body = File.ReadAllText(Path.Combine(mail.Message(), "message.txt"));
+            Assert.Equal(2, body.Split(new[] { "Part #: " + mail.Part }, StringSplitOptions.None).Length - 1);
         }
 
         [Fact]
