@@ -16,12 +16,12 @@ Public Class frmLogin
     Private Function GetUserRightsAsString(ByVal level As Integer) As String
         Dim security As String = Nothing
         Select Case level
-            Case 1
-                security = CStr(1)
-            Case 2
-                security = CStr(2)
-            Case 3
-                security = CStr(3)
+            Case administrator
+                security = CStr(administrator)
+            Case maintenance
+                security = CStr(maintenance)
+            Case reports
+                security = CStr(reports)
         End Select
         Return security
     End Function

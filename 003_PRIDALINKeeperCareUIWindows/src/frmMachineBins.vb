@@ -121,8 +121,8 @@ Public Class frmMachineBins
     Private emptyProductNo As Integer
     Private currentMachineNo As Integer     'selected machine no. from MachineCB
     Private currentMachineType As String
-    Private binPnlWidth As Integer = 40
-    Private binPnlHeight As Integer = 40
+    Private binPnlWidth As Integer = keeperbinPnlWidth
+    Private binPnlHeight As Integer = keeperbinPnlHeight
     Private moduleGBStartX As Integer = 478
     Private moduleGBStartY As Integer = 53
     Private KribCompanionGBStartX As Integer = 478
@@ -181,8 +181,8 @@ Public Class frmMachineBins
                 Me.Height = keeperHeight
                 KeeperGB.Height = keeperGBHeight
                 KeeperGB.Width = keeperGBWidth
-                binPnlWidth = 40
-                binPnlHeight = 40
+                binPnlWidth = keeperbinPnlWidth
+                binPnlHeight = keeperbinPnlHeight
                 moduleGBStartX = module2DGBStartX
                 moduleGBStartY = module2DGBStartY
                 moduleGBWidth = module2DGBWidth
@@ -199,8 +199,8 @@ Public Class frmMachineBins
                 Me.Height = keeper3DHeight
                 KeeperGB.Height = keeper3DGBHeight
                 KeeperGB.Width = keeper3DGBWidth
-                binPnlWidth = 36
-                binPnlHeight = 36
+                binPnlWidth = keeper3DbinPnlWidth
+                binPnlHeight = keeper3DbinPnlHeight
 
                 keeper3DLeft = keeperLeft * keeperGBWidth
                 ' With no companions the start becomes 0, but the companion box is hidden in that
@@ -225,8 +225,8 @@ Public Class frmMachineBins
                 Me.Height = kribHeight
                 KeeperGB.Height = kribGBHeight
                 KeeperGB.Width = keeperGBWidth
-                binPnlWidth = 36
-                binPnlHeight = 36
+                binPnlWidth = kribbinPnlWidth
+                binPnlHeight = kribbinPnlHeight
                 keeper3DLeft = keeperLeft * keeperGBWidth
                 KribCompanionGBStartX = moduleKribGBStartX * keeperLeft
                 KribCompanionGBStartY = moduleKribGBStartY * keeperLeft
@@ -248,8 +248,8 @@ Public Class frmMachineBins
                 Me.Height = keeperHeight
                 KeeperGB.Height = keeperGBHeight
                 KeeperGB.Width = keeperGBWidth
-                binPnlWidth = 40
-                binPnlHeight = 40
+                binPnlWidth = keeperbinPnlWidth
+                binPnlHeight = keeperbinPnlHeight
                 moduleGBStartX = module2DGBStartX
                 moduleGBStartY = module2DGBStartY
                 moduleGBWidth = module2DGBWidth
@@ -802,7 +802,7 @@ Public Class frmMachineBins
             machineBinsRow.MachineNo = Me.currentMachineNo
             machineBinsRow.Bin = bin
             machineBinsRow.ProductNo = 1
-            If bin < binNoStart + 40 Then
+            If bin < binNoStart + moduleLockerNoOffset Then
                 machineBinsRow.Capacity = Convert.ToInt32(pridalinDSSingleton.GetAttributeValue("Chain Module Bin Max Capacity"))
             Else
                 machineBinsRow.Capacity = 1
