@@ -45,7 +45,7 @@ stop() {
 }
 
 standins() {
-  start SqlServer "$SQL_PORT" --port "$SQL_PORT" --db "$DATA/PRIDALIN.db" --schema 002_PRIDALINKeeperCareDomain/database/PRIDALIN.sql
+  start SqlServer "$SQL_PORT" --port "$SQL_PORT" --db "$DATA/PRIDALIN.db" --schema PRIDALIN.KeeperCare.Domain/database/PRIDALIN.sql
   start EmailService "$MAIL_PORT" --port "$MAIL_PORT" --dir "$DATA/mail"
   start EmailService "$MAIL_BACKUP_PORT" --port "$MAIL_BACKUP_PORT" --dir "$DATA/mail-backup"
   start VendingMachine "$MACHINE_PORT" --port "$MACHINE_PORT" --log "$DATA/machine.log"
@@ -85,12 +85,12 @@ case "${1:-}" in
     ;;
   ui)
     build; standins || exit 1
-    cd 003_PRIDALINKeeperCareUIWindows/src/bin/Debug/net48 || exit 1
+    cd PRIDALIN.KeeperCare.UI.Windows/src/bin/Debug/net48 || exit 1
     if [ -n "${DISPLAY:-}" ]; then mono PRIDALIN.KeeperCare.UI.Windows.exe; else xvfb-run -a mono PRIDALIN.KeeperCare.UI.Windows.exe; fi
     ;;
   service)
     build; standins || exit 1
-    cd 004_PRIDALINKeeperCareUIWindowsRepor/src/bin/Debug/net48 || exit 1
+    cd PRIDALIN.KeeperCare.UI.Windows.ReportService/src/bin/Debug/net48 || exit 1
     mono-service -l:"$DATA/ReportService.lock" ReportService.exe
     echo "ReportService started; its log: $(pwd)/logs/ReportService.log"
     ;;

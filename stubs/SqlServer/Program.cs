@@ -2,7 +2,7 @@
 // System.Data.SqlClient code connects to; it runs each batch, parameterised query and stored
 // procedure on SQLite (Microsoft.Data.Sqlite). Not SQL Server: it translates only the T-SQL the
 // project uses. Start:
-//   dotnet run --project stubs/SqlServer -- --port 11433 --db .data/PRIDALIN.db --schema 002_PRIDALINKeeperCareDomain/database/PRIDALIN.sql
+//   dotnet run --project stubs/SqlServer -- --port 11433 --db .data/PRIDALIN.db --schema PRIDALIN.KeeperCare.Domain/database/PRIDALIN.sql
 // The database file is created from the schema script when it is absent (or has no tables) and
 // kept between runs.
 using System.Net;
