@@ -767,7 +767,7 @@ namespace PRIDALIN.KeeperCare.Business
 						@""",""" + rdr["MachineBinsCurrentQty"].ToString().Replace(@"""", @"""""") +
 						@""",""" + rdr["ProductsPackageQty"].ToString().Replace(@"""", @"""""") +
 						@""",""" + ReorderQty.ToString().Replace(@"""", @"""""") +
-						@""",""" + ExtQty.ToString().ToString().Replace(@"""", @"""""") +
+						@""",""" + ExtQty.ToString().Replace(@"""", @"""""") +
 						@""",""" + string.Format(@"{0:C}", rdr["ProductsPrice"]) +
 						@""",""" + string.Format(@"{0:C}", ExtPrice) +
 						@""",""""");
@@ -1311,7 +1311,7 @@ namespace PRIDALIN.KeeperCare.Business
 						@""",""" + rdr["MachineBinsCurrentQty"].ToString().Replace(@"""", @"""""") +
 						@""",""" + rdr["ProductsPackageQty"].ToString().Replace(@"""", @"""""") +
 						@""",""" + ReorderQty.ToString().Replace(@"""", @"""""") +
-						@""",""" + ExtQty.ToString().ToString().Replace(@"""", @"""""") +
+						@""",""" + ExtQty.ToString().Replace(@"""", @"""""") +
 						@""",""" + string.Format(@"{0:C}", rdr["ProductsPrice"]) +
 						@""",""" + string.Format(@"{0:C}", ExtPrice) +
 						@""",""""");
