@@ -41,8 +41,8 @@ Public Class PRIDALINDataSetSingleton
     Private Shared classLocker As New Object
     ''' <summary>
     ''' When a method holds both AddTransactionLocker and classLocker, it takes
-    ''' AddTransactionLocker first. GetInstance, AddTransaction, AddJob and Init all follow this
-    ''' order, and a new caller must too.
+    ''' AddTransactionLocker first. GetInstance, AddTransaction, AddTransactions, AddJob and Init all
+    ''' follow this order, and a new caller must too.
     ''' </summary>
     Private Shared AddTransactionLocker As New Object
     ''' <summary>
@@ -840,7 +840,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -867,6 +867,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
+            connection.Close()
         End Try
 
         Return ret
@@ -895,7 +896,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -947,7 +948,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -1035,7 +1036,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -1074,6 +1075,7 @@ Public Class PRIDALINDataSetSingleton
                 log.ErrorFormat(ex.ToString)
                 Throw ex
             Finally
+                connection.Close()
             End Try
         End If
     End Sub
@@ -1220,7 +1222,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -1259,7 +1261,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -1340,7 +1342,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -1398,7 +1400,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -1430,7 +1432,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
         Return ret
     End Function
@@ -1541,7 +1543,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -1707,6 +1709,8 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
+            If reader IsNot Nothing Then reader.Close()
+            connection.Close()
         End Try
         Return 0
     End Function
@@ -1793,6 +1797,7 @@ Public Class PRIDALINDataSetSingleton
             nTransactionCnt = 9999
             Throw ex
         Finally
+            connection.Close()
         End Try
 
         Return nTransactionCnt
@@ -1826,7 +1831,7 @@ Public Class PRIDALINDataSetSingleton
             log.ErrorFormat(ex.ToString)
             Throw ex
         Finally
-
+            connection.Close()
         End Try
 
         Return ret
@@ -2001,6 +2006,8 @@ Public Class PRIDALINDataSetSingleton
     Public Sub AddTransactions(ByVal machineId As String, ByVal transactions As List(Of String))
         ' An empty list saves nothing. Records that are valid are applied in order.
         If transactions.Count > 0 Then
+            SyncLock AddTransactionLocker
+            SyncLock classLocker
             For Each transaction In transactions
                 ' Records of any other length are skipped without logging.
                 If transaction.Length = 30 Then
@@ -2047,6 +2054,8 @@ Public Class PRIDALINDataSetSingleton
             Update_MachineBins()
             Update_Products()
             Update_Transactions()
+            End SyncLock
+            End SyncLock
         End If
     End Sub
 
