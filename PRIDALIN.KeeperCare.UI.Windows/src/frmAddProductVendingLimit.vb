@@ -92,7 +92,7 @@ Public Class frmAddProductVendingLimit
         Dim sqlcmd As Object = New SqlCommand(CType(txt, String), CType(sqlconn, SqlConnection))
 
         productsBS = GetBindingSource(CType(sqlcmd, SqlCommand))
-        productsBS.Sort = "PartNum"
+        If productsBS IsNot Nothing Then productsBS.Sort = "PartNum"
         With Me.ProductsCB
             .DataSource = productsBS
             .DisplayMember = "PartNum"
@@ -127,7 +127,7 @@ Public Class frmAddProductVendingLimit
         Dim sqlcmdGroups As Object = New SqlCommand(CType(txtGroups, String), CType(sqlconnGroups, SqlConnection))
 
         groupsBS = GetBindingSource(CType(sqlcmdGroups, SqlCommand))
-        groupsBS.Sort = "GroupName"
+        If groupsBS IsNot Nothing Then groupsBS.Sort = "GroupName"
         With Me.GroupCB
             .DataSource = groupsBS
             .DisplayMember = "GroupName"
@@ -392,6 +392,7 @@ Public Class frmAddProductVendingLimit
             ' text.
             Dim str_error As String = "Connection to database failed." & Chr(13) & Chr(10) & myerror.ToString
             MessageBox.Show(str_error, "ERROR", MessageBoxButtons.OK)
+        Finally
             connect.Close()
         End Try
 
