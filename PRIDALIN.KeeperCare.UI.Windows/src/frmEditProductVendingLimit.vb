@@ -142,6 +142,8 @@ Public Class frmEditProductVendingLimit
             log.ErrorFormat(ex.ToString)
             MsgBox(ex.ToString)
             Throw ex
+        Finally
+            SqlCnn.Close()
         End Try
 
     End Sub
@@ -168,7 +170,7 @@ Public Class frmEditProductVendingLimit
         Dim sqlcmd = New SqlCommand(sqlquery, sqlcnn)
 
         productsBS = GetBindingSource(sqlcmd)
-        productsBS.Sort = "PartNum"
+        If productsBS IsNot Nothing Then productsBS.Sort = "PartNum"
 
         With ProductsCB
             .DataSource = productsBS
@@ -204,7 +206,7 @@ Public Class frmEditProductVendingLimit
         groupSqlCmd = New SqlCommand(sqlquery, groupSqlCnn)
 
         groupsBS = GetBindingSource(groupSqlCmd)
-        groupsBS.Sort = "GroupName"
+        If groupsBS IsNot Nothing Then groupsBS.Sort = "GroupName"
         With GroupCB
             .DataSource = groupsBS
             .DisplayMember = "GroupName"
@@ -362,7 +364,7 @@ Public Class frmEditProductVendingLimit
 
         ElseIf String.IsNullOrEmpty(PeriodTypeCB.SelectedValue) Then
             MsgBox("Please select a period type.")
-            LimitPeriodTB.Focus()
+            PeriodTypeCB.Focus()
 
         Else
             ' Specify the connection string.
@@ -482,6 +484,7 @@ Public Class frmEditProductVendingLimit
                 Dim strMessage As String
                 strMessage = "Connection to database failed." + vbNewLine + ex.ToString
                 MessageBox.Show(strMessage, "ERROR", MessageBoxButtons.OK)
+            Finally
                 sqlConnection.Close()
             End Try
 
