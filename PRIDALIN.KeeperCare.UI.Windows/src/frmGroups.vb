@@ -126,7 +126,7 @@ Public Class frmGroups
             .Name = "UserNoDGVC"
             .HeaderText = "User"
             .DataSource = groupusersBS
-            .DataPropertyName = "Name"
+            .DataPropertyName = "UserNo"
             .DisplayMember = "Name"
             .ValueMember = "UserNo"
             .Width = 180
@@ -163,7 +163,7 @@ Public Class frmGroups
             sqlComm.Parameters.AddWithValue("@GroupNo", GroupsCB.SelectedValue)
 
             groupusersBS = GetBindingSource(sqlComm)
-            groupusersBS.Sort = "UserNo ASC"
+            If groupusersBS IsNot Nothing Then groupusersBS.Sort = "UserNo ASC"
             GroupUsersDGV.DataSource = groupusersBS
         End If
 
@@ -179,7 +179,7 @@ Public Class frmGroups
         sqlComm.Parameters.AddWithValue("@GroupNo", GroupsCB.SelectedValue)
 
         availableUsersBS = GetBindingSource(sqlComm)
-        availableUsersBS.Sort = "Name ASC"
+        If availableUsersBS IsNot Nothing Then availableUsersBS.Sort = "Name ASC"
         AvailableUsersDGV.DataSource = availableUsersBS
 
         AddAvailableUsersDGVColumns()
@@ -197,6 +197,7 @@ Public Class frmGroups
         Dim sqlConn = New SqlConnection(connString)
         Dim sqlComm = New SqlCommand(commString, sqlConn)
         groupsBS = GetBindingSource(sqlComm)
+        If groupsBS Is Nothing Then Return
 
         ' An empty Groups table is seeded with 100 groups. Each insert is separate, so a failed
         ' one shows a dialog and the loop goes on with the next number.
@@ -285,7 +286,7 @@ Public Class frmGroups
             'update the database entry
             sqlConn.Open()
             sqlComm.Parameters.Clear()
-            sqlComm.CommandText = "update Groups set GroupName = @GroupName where GroupNo = @GroupNo;"
+            sqlComm.CommandText = "update Groups set GroupName = @GroupName, LastModified = @LastModified where GroupNo = @GroupNo;"
             sqlComm.Parameters.AddWithValue("@GroupName", GroupTB.Text)
             sqlComm.Parameters.AddWithValue("@GroupNo", groupNumber)
             sqlComm.Parameters.AddWithValue("@LastModified", Date.Now)
