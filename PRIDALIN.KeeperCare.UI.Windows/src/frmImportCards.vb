@@ -81,7 +81,7 @@ Public Class frmImportCards
     Private Sub CSVImportCards(ByVal myCSVPath As String)
         Dim myRecord As String
         Dim myCounter As Integer = 0
-        Dim myParser As New FileIO.TextFieldParser(myCSVPath)
+        Using myParser As New FileIO.TextFieldParser(myCSVPath)
         myParser.TextFieldType = FieldType.Delimited
         myParser.Delimiters = New String() {","}
         myParser.HasFieldsEnclosedInQuotes = True
@@ -121,6 +121,7 @@ Public Class frmImportCards
                 Exit Sub
             End Try
         End While
+        End Using
 
         ' myCounter includes the header row, so the imported count is one less. A header plus
         ' three data rows gives myCounter 4 and "3 cards were imported." Rows skipped as empty are
@@ -205,6 +206,7 @@ Public Class frmImportCards
                                 ex.ToString(), _
                                 "Import Aborted", _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            myConnection.Close()
             Exit Sub
         End Try
 
@@ -357,7 +359,7 @@ Public Class frmImportCards
 
         Dim myCounter As Integer = 0
 
-        Dim myParser As New FileIO.TextFieldParser(myCSVPath)
+        Using myParser As New FileIO.TextFieldParser(myCSVPath)
         myParser.TextFieldType = FieldType.Delimited
         myParser.Delimiters = New String() {","}
         myParser.HasFieldsEnclosedInQuotes = True
@@ -381,6 +383,13 @@ Public Class frmImportCards
                 Return "FAIL"
             End Try
         End While
+        End Using
+        If myCounter = 0 Then
+            MessageBox.Show("Specified file does not contain the right headers.", _
+                            "Import Aborted", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return "FAIL"
+        End If
         Return "FINE"
     End Function
 
@@ -433,6 +442,7 @@ Public Class frmImportCards
                                 ex.ToString(), _
                                 "Import Aborted", _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            myConnection.Close()
             Return "FAIL"
         End Try
         Return "FINE"
@@ -448,6 +458,14 @@ Public Class frmImportCards
         Dim myMaxLength() As Integer = {0, 0, 50}
         Dim myField As Integer
 
+
+        If CurrentRecord.Length < myHeaders.Length Then
+            MessageBox.Show("Line " & mycounter & " has fewer than " & myHeaders.Length & " fields." & vbNewLine & _
+                            "Please fix the file and try again.", _
+                            "Import Aborted", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return "FAIL"
+        End If
 
         'Check if it is the first line, if yes then check headers, skip the rest
         If mycounter = 1 Then
