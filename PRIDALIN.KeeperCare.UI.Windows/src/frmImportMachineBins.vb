@@ -74,7 +74,7 @@ Public Class frmImportMachineBins
         Dim myCurrentLine As Integer = 0
 
         REM open text file with TextFieldParser. USe comma delimeter 
-        Dim myTextFieldParser As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
+        Using myTextFieldParser As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
         myTextFieldParser.TextFieldType = FileIO.FieldType.Delimited
         myTextFieldParser.Delimiters = New String() {","}
         ' Quoted fields may contain commas.
@@ -110,6 +110,7 @@ Public Class frmImportMachineBins
                 Exit Sub
             End Try
         Loop
+        End Using
 
         REM give finishing message
         If myCurrentLine > 2 Then
@@ -194,6 +195,7 @@ Public Class frmImportMachineBins
                 End If
             Next
         Catch ex As Exception
+            myExcelConn.Close()
             MessageBox.Show("Unexpected error occurs:" & vbNewLine & ex.ToString, "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             Exit Sub
         End Try
@@ -311,7 +313,7 @@ Public Class frmImportMachineBins
         Dim myCurrentLine As Integer = 0
 
         REM open text file with TextFieldParser. USe comma delimeter 
-        Dim myTextFieldParser As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
+        Using myTextFieldParser As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
         myTextFieldParser.TextFieldType = FileIO.FieldType.Delimited
         myTextFieldParser.Delimiters = New String() {","}
         myTextFieldParser.HasFieldsEnclosedInQuotes = True
@@ -332,8 +334,12 @@ Public Class frmImportMachineBins
             Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                 MessageBox.Show("Unexpected error occurs:" & vbNewLine & ex.ToString, "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 Return "FAIL"
+            Catch ex As IndexOutOfRangeException
+                MessageBox.Show("Unexpected error occurs:" & vbNewLine & ex.ToString, "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                Return "FAIL"
             End Try
         Loop
+        End Using
 
         Return "FINE"
     End Function
@@ -395,6 +401,7 @@ Public Class frmImportMachineBins
                 End If
             Next
         Catch ex As Exception
+            myExcelConn.Close()
             MessageBox.Show("Unexpected error occurs:" & vbNewLine & ex.ToString, "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             Return "FAIL"
         End Try
