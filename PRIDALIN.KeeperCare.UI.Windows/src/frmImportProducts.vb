@@ -72,7 +72,7 @@ Public Class frmImportProducts
         Dim currentRecord As String()
         Dim counter As Integer = 0
 
-        Dim csvparser As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
+        Using csvparser As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
         csvparser.TextFieldType = FileIO.FieldType.Delimited
         csvparser.Delimiters = New String() {","}
         csvparser.HasFieldsEnclosedInQuotes = True
@@ -104,10 +104,11 @@ Public Class frmImportProducts
                 Exit Sub
             End Try
         End While
+        End Using
         ' The counter includes the header row, so counter - 1 is the number of products. For
         ' example, a header plus 3 products gives counter 4, and the message reads "3 products".
-        If counter > 1 Then
-            MsgBox(counter - 1 & " products were imported.", , "Import Completed")
+        If counter <> 2 Then
+            MsgBox(Math.Max(counter - 1, 0) & " products were imported.", , "Import Completed")
         Else
             MsgBox(counter - 1 & " product was imported.", , "Import Completed")
         End If
@@ -181,10 +182,11 @@ Public Class frmImportProducts
         Catch ex As Exception
             MessageBox.Show("Unexpected error occurs:" & ControlChars.CrLf & ex.ToString, _
                                 "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            xltoday.Close()
             Exit Sub
         End Try
-        If counter > 1 Then
-            MsgBox(counter - 1 & " products were imported.", , "Import Completed")
+        If counter <> 2 Then
+            MsgBox(Math.Max(counter - 1, 0) & " products were imported.", , "Import Completed")
         Else
             MsgBox(counter - 1 & " product was imported.", , "Import Completed")
         End If
@@ -307,7 +309,7 @@ Public Class frmImportProducts
         Dim currentRecord As String()
         Dim counter As Integer = 0
 
-        Dim csvparser As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
+        Using csvparser As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
         csvparser.TextFieldType = FileIO.FieldType.Delimited
         csvparser.Delimiters = New String() {","}
         csvparser.HasFieldsEnclosedInQuotes = True
@@ -329,6 +331,7 @@ Public Class frmImportProducts
 
             End Try
         End While
+        End Using
 
         Return "FINE"
     End Function
@@ -379,6 +382,7 @@ Public Class frmImportProducts
         Catch ex As Exception
             MessageBox.Show("Unexpected error occurs:" & ControlChars.CrLf & ex.ToString, _
                                 "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            xltoday.Close()
             Return "FAIL"
 
         End Try
@@ -400,6 +404,12 @@ Public Class frmImportProducts
 
         Dim NS As System.Globalization.NumberStyles = Globalization.NumberStyles.Currency
         Dim NFI As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CurrentCulture
+
+        If CurrentRecord.Length < myHeaders.Length Then
+            MessageBox.Show("Line " & mycounter & " has " & CurrentRecord.Length & " fields but " & myHeaders.Length & " are expected.", "Import Aborted", MessageBoxButtons.OK, _
+                                    MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return "FAIL"
+        End If
 
         ' Only the very first record is treated as the header. A file that starts with a blank row
         ' fails this check.
