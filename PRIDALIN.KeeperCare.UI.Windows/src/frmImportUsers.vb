@@ -12,6 +12,8 @@ Public Class frmImportUsers
     Dim myHeaders() As String = New String() {"Name", "CardNo", "Id", "DeptName"}
     'used to verify the cardNo is unique in the file
     Private myCardNoArrayList As New ArrayList
+    'line number of each entry in myCardNoArrayList, used in messages
+    Private myCardNoLineArrayList As New ArrayList
 
     Private Sub ImportUsersBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportUsersBrowse.Click
         'set up the dialog box for file selection
@@ -78,7 +80,7 @@ Public Class frmImportUsers
     Private Sub CSVImportUsers(ByVal myCSVPath As String)
         Dim counter As Integer = 0
 
-        Dim MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
         MyReader.TextFieldType = Microsoft.VisualBasic.FileIO.FieldType.Delimited
         MyReader.Delimiters = New String() {","}
         ' Quoted fields let a name contain commas.
@@ -113,11 +115,12 @@ Public Class frmImportUsers
                 Exit Sub
             End Try
         End While
+        End Using
 
         ' counter includes the header row. For example, a header plus 3 users gives counter 4 and
         ' the message "3 users were imported".
-        If counter > 1 Then
-            MsgBox((counter - 1).ToString() + " users were imported.", MsgBoxStyle.OkOnly, "Import Completed")
+        If counter <> 2 Then
+            MsgBox(Math.Max(counter - 1, 0).ToString() + " users were imported.", MsgBoxStyle.OkOnly, "Import Completed")
         Else
             MsgBox((counter - 1).ToString() + " user was imported.", MsgBoxStyle.OkOnly, "Import Completed")
         End If
@@ -191,12 +194,13 @@ Public Class frmImportUsers
                 End If
             Next row
         Catch exp As Exception
+            objConn.Close()
             MessageBox.Show("Unexpected error occurs:" + vbCrLf + exp.ToString(), "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
         End Try
 
-        If counter > 1 Then
-            MsgBox((counter - 1).ToString() + " users were imported.", MsgBoxStyle.OkOnly, "Import Completed")
+        If counter <> 2 Then
+            MsgBox(Math.Max(counter - 1, 0).ToString() + " users were imported.", MsgBoxStyle.OkOnly, "Import Completed")
         Else
             MsgBox((counter - 1).ToString() + " user was imported.", MsgBoxStyle.OkOnly, "Import Completed")
         End If
@@ -342,7 +346,7 @@ Public Class frmImportUsers
     ''' </summary>
     Private Function CSVCheckUsers(ByVal myCSVPath As String) As String
         Dim counter As Integer = 0
-        Dim MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(myCSVPath)
         MyReader.TextFieldType = Microsoft.VisualBasic.FileIO.FieldType.Delimited
         MyReader.Delimiters = New String() {","}
         MyReader.HasFieldsEnclosedInQuotes = True
@@ -362,6 +366,7 @@ Public Class frmImportUsers
                 Return "FAIL"
             End Try
         End While
+        End Using
 
         Return "FINE"
     End Function
@@ -409,6 +414,7 @@ Public Class frmImportUsers
                 End If
             Next row
         Catch exp As Exception
+            objConn.Close()
             MessageBox.Show("Unexpected error occurs:" + vbCrLf + exp.ToString(), "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Return "FAIL"
         End Try
@@ -438,11 +444,19 @@ Public Class frmImportUsers
         Dim myReader As System.Data.SqlClient.SqlDataReader
         Dim mySql As String
 
+        If CurrentRecord.Length < alen Then
+            MessageBox.Show("Line " + mycounter.ToString + " has " + CurrentRecord.Length.ToString + " fields but " + alen.ToString + " are expected." + vbCrLf + _
+                            "Please fix the file and try again.", "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, _
+                            MessageBoxDefaultButton.Button1)
+            Return "FAIL"
+        End If
+
         'check the file headers
         If mycounter = 1 Then
             ' The list is a form field, and it is cleared only when a header row is checked. A
             ' second import from the same form therefore starts empty.
             myCardNoArrayList.Clear()
+            myCardNoLineArrayList.Clear()
             For i As Integer = 0 To alen - 1
                 ' Header names are compared ignoring case. Only the first four columns are
                 ' checked, so extra columns after DeptName are allowed and ignored.
@@ -591,12 +605,13 @@ Public Class frmImportUsers
             '---is cardNo unique in the file?
             If myCardNoArrayList.Count = 0 Then
                 myCardNoArrayList.Add(CurrentRecord(1))
+                myCardNoLineArrayList.Add(mycounter)
             Else
-                myCardNoCounter = 2
+                myCardNoCounter = 0
                 For Each str As String In myCardNoArrayList
                     If String.Compare(str, CurrentRecord(1), True) = 0 Then
                         MessageBox.Show("CardNo on line " + mycounter.ToString + ", " + CurrentRecord(1) + _
-                                        ", is used twice." + vbCrLf + "It was previously used on line " + myCardNoCounter.ToString + "." + _
+                                        ", is used twice." + vbCrLf + "It was previously used on line " + myCardNoLineArrayList(myCardNoCounter).ToString() + "." + _
                                         vbCrLf + "Please update the file so the CardNo is unique. ", "Import Aborted", _
                                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                         Return "FAIL"
@@ -604,6 +619,7 @@ Public Class frmImportUsers
                     myCardNoCounter = myCardNoCounter + 1
                 Next
                 myCardNoArrayList.Add(CurrentRecord(1))
+                myCardNoLineArrayList.Add(mycounter)
             End If
         End If 'mycounters as for check on all but header
 
