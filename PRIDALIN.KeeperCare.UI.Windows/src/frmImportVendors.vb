@@ -74,7 +74,7 @@ Public Class frmImportVendors
     Private Sub CSVImportVendors(ByVal myPath As String)
         Dim mycounter As Integer = 0
 
-        Dim MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(myPath)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(myPath)
         MyReader.TextFieldType = FileIO.FieldType.Delimited
         MyReader.Delimiters = New String() {","}
         MyReader.HasFieldsEnclosedInQuotes = True
@@ -108,10 +108,11 @@ Public Class frmImportVendors
                 Exit Sub
             End Try
         End While
-        ' mycounter includes the header row, so the count shown is mycounter - 1. For example, a
+        End Using
+        ' mycounter includes the header row, so the count shown is mycounter - 1 (never below 0). For example, a
         ' header and 3 vendor rows give mycounter 4 and show "3 vendors were imported".
-        If mycounter > 1 Then
-            MsgBox(CStr(mycounter - 1) & " vendors were imported.", MsgBoxStyle.OkOnly, "Import Completed")
+        If mycounter <> 2 Then
+            MsgBox(CStr(Math.Max(mycounter - 1, 0)) & " vendors were imported.", MsgBoxStyle.OkOnly, "Import Completed")
         Else
             MsgBox(CStr(mycounter - 1) & " vendor was imported.", MsgBoxStyle.OkOnly, "Import Completed")
         End If
@@ -198,8 +199,8 @@ Public Class frmImportVendors
         End Try
 
         ' mycounter includes the header row, so the count shown is mycounter - 1.
-        If mycounter > 1 Then
-            MsgBox(CStr(mycounter - 1) & " vendors were imported.", MsgBoxStyle.OkOnly, "Import Completed")
+        If mycounter <> 2 Then
+            MsgBox(CStr(Math.Max(mycounter - 1, 0)) & " vendors were imported.", MsgBoxStyle.OkOnly, "Import Completed")
         Else
             MsgBox(CStr(mycounter - 1) & " vendor was imported.", MsgBoxStyle.OkOnly, "Import Completed")
         End If
@@ -280,7 +281,7 @@ Public Class frmImportVendors
     Private Function CSVCheckVendors(ByVal myPath As String) As String
         Dim mycounter As Integer = 0
 
-        Dim MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(myPath)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(myPath)
         MyReader.TextFieldType = FileIO.FieldType.Delimited
         MyReader.Delimiters = New String() {","}
         MyReader.HasFieldsEnclosedInQuotes = True
@@ -302,6 +303,7 @@ Public Class frmImportVendors
                 Return "FAIL"
             End Try
         End While
+        End Using
         Return "FINE"
     End Function
 
@@ -353,6 +355,7 @@ Public Class frmImportVendors
         Catch ex As Exception
             MessageBox.Show("Unexpected error occurs:" & vbNewLine & _
                             ex.ToString, "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            sqlConnection1.Close()
             Return "FAIL"
         End Try
 
@@ -365,6 +368,13 @@ Public Class frmImportVendors
         Dim myRequired() As Integer = New Integer() {1, 0}
         Dim myMaxLengths() As Integer = New Integer() {50, 50}
         Dim myHeaderCount As Integer = myHeaders.Length
+
+        If CurrentRecord.Length < myHeaderCount Then
+            MessageBox.Show("Line " & CStr(mycounter) & " has " & CStr(CurrentRecord.Length) & " fields but " & CStr(myHeaderCount) & " are expected." & vbNewLine & _
+                            "Please fix the file and try again.", "Import Aborted", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return "FAIL"
+        End If
 
         If mycounter = 1 Then
             'Check correct spreadsheet is being imported
