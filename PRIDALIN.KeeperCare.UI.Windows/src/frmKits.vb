@@ -153,7 +153,9 @@ Public Class frmKits
                     Dim cmd = New SqlCommand(sql, cnn)
                     cmd.Parameters.AddWithValue("@MachineNo", MachinesCB.SelectedValue)
                     cmd.Parameters.AddWithValue("@MachineKitNo", KitsCB.SelectedValue)
-                    kitbinsBS = GetBindingSource(cmd)
+                    Dim bs = GetBindingSource(cmd)
+                    If bs Is Nothing Then Return
+                    kitbinsBS = bs
                     kitbinsBS.Sort = "Position ASC"
                     KitBinsDGV.DataSource = kitbinsBS
                 End If
@@ -167,6 +169,7 @@ Public Class frmKits
         Dim cmd = New SqlCommand(sql, cnn)
         cmd.Parameters.AddWithValue("@MachineNo", MachinesCB.SelectedValue)
         availableBinsBS = GetBindingSource(cmd)
+        If availableBinsBS Is Nothing Then Return
         availableBinsBS.Sort = "Bin ASC"
         AvailableBinsDGV.DataSource = availableBinsBS
         AddAvailableBinsDGVColumns()
@@ -183,6 +186,7 @@ Public Class frmKits
         Dim cmd = New SqlCommand(sql, cnn)
         cmd.Parameters.AddWithValue("@MachineNo", MachinesCB.SelectedValue)
         kitsBS = GetBindingSource(cmd)
+        If kitsBS Is Nothing Then Return
         kitsBS.Sort = "Kit ASC"
         Dim kitno As String
         If Not (kitsBS.Count > 0) Then
@@ -217,6 +221,7 @@ Public Class frmKits
             cmd.CommandText = "select * from MachineKits where MachineNo = @MachineNo;"
             cmd.Parameters.AddWithValue("@MachineNo", MachinesCB.SelectedValue)
             kitsBS = GetBindingSource(cmd)
+            If kitsBS Is Nothing Then Return
             kitsBS.Sort = "Kit ASC"
         End If
         With KitsCB
@@ -254,6 +259,10 @@ Public Class frmKits
         Dim cnn = New SqlConnection(ConnectionString)
         Dim cmd = New SqlCommand(sql, cnn)
         machinesBS = GetBindingSource(cmd)
+        If machinesBS Is Nothing Then
+            machinesBS = New BindingSource
+            Return
+        End If
         machinesBS.Filter = "Active = 1"
         machinesBS.Sort = "Id"
         With MachinesCB
@@ -268,6 +277,7 @@ Public Class frmKits
         End If
         PopulateKitsCB()
         ' PopulateKitsCB seeds kits for a machine that has none, so index 0 normally exists here.
+        If kitsBS Is Nothing Then Return
         KitsCB.SelectedIndex = 0
         cmd.Parameters.Clear()
         ' kitbinsBS is built directly here because KitBinsDGV_Bind refuses to run while it is
@@ -276,6 +286,7 @@ Public Class frmKits
         cmd.Parameters.AddWithValue("@MachineNo", MachinesCB.SelectedValue)
         cmd.Parameters.AddWithValue("@MachineKitNo", KitsCB.SelectedValue)
         kitbinsBS = GetBindingSource(cmd)
+        If kitbinsBS Is Nothing Then Return
         kitbinsBS.Sort = "Position ASC"
         PopulateAllDGV()
         formLoaded = True
@@ -350,6 +361,7 @@ Public Class frmKits
                 MessageBox.Show(msgstr, "ERROR", MessageBoxButtons.OK)
                 log.DebugFormat(msgstr & ": {0}", ex)
                 cnn.Close()
+                Return
             End Try
 
 
