@@ -163,6 +163,8 @@ Public Class frmLocations
         Catch ex As Exception
             log.ErrorFormat(ex.ToString)
             Throw ex
+        Finally
+            sqlCn.Dispose()
         End Try
 
     End Sub
