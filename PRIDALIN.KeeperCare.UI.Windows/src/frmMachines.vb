@@ -344,18 +344,22 @@ Public Class frmMachines
                 ' type gives the type-change checks above a real type to compare against.
                 If mRow.PreviousMachineType = "new" Then mRow.PreviousMachineType = mRow.MachineType    'there are some existing rows that contains the text "new".
             Next
+            Dim machinesSaved As Boolean = False
             Try
                 log.DebugFormat("{0}: updating machines and adding default machinebins and machinesettings configuration.", System.Reflection.MethodBase.GetCurrentMethod().Name)
                 ' Machines are saved before the bin and settings calls, which read MachineNo from
                 ' every machine row.
                 pridalinDSSingleton.Update_Machines()
+                machinesSaved = True
                 ' Every machine row is passed here, not only the one just added.
                 AddDefaultMachineBins()
                 AddDefaultMachineSettings()
             Catch ex As Exception
                 ' Any exception from the save or from adding bins or settings lands here and
                 ' reverts the unsaved machine edits.
+                log.Error("Updating machines or adding default machinebins and machinesettings failed.", ex)
                 Dim message As String = "Sorry, unable to add this machine.  It is possible that the machine entered was a duplicate."
+                If machinesSaved Then message = "The machine was saved, but its default bins or settings could not be added."
                 MessageBox.Show(message, "ERROR", MessageBoxButtons.OK)
                 pridalinDSSingleton.PRIDALINDataSet.Machines.RejectChanges()
             End Try
