@@ -150,7 +150,9 @@ Public Class frmProductVendingLimits
         Dim cmd = New SqlCommand(prdTsprvLimitsSql, con)
         productvendinglimitBS = GetBindingSource(cmd)
         ' Sorts on the DataTable column, so ProductVendingLimitNo must stay in the SELECT list.
-        productvendinglimitBS.Sort = "ProductVendingLimitNo"
+        If productvendinglimitBS IsNot Nothing Then
+            productvendinglimitBS.Sort = "ProductVendingLimitNo"
+        End If
 
         ProductVendingLimitsDGV.DataSource = productvendinglimitBS
         ProductVendingLimitsDGV.Refresh()
@@ -180,7 +182,9 @@ Public Class frmProductVendingLimits
         Dim con = New SqlConnection(stgConnection)
         Dim cmd = New SqlCommand(prdTsprvLimitsSql, con)
         productvendinglimitBS = GetBindingSource(cmd)
-        productvendinglimitBS.Sort = "ProductVendingLimitNo"
+        If productvendinglimitBS IsNot Nothing Then
+            productvendinglimitBS.Sort = "ProductVendingLimitNo"
+        End If
 
         ProductVendingLimitsDGV.DataSource = productvendinglimitBS
         ' Without the blank new row, every row index in CellClick refers to a real rule.
@@ -230,6 +234,8 @@ Public Class frmProductVendingLimits
             ' The exception goes back up to CellClick after logging and the message box, so the
             ' grid refresh and the "deleted" message there are skipped when the delete fails.
             Throw ex
+        Finally
+            conn.Close()
         End Try
     End Sub
     Private Sub ProductVendingLimitsDGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles ProductVendingLimitsDGV.CellClick
@@ -249,7 +255,11 @@ Public Class frmProductVendingLimits
                 If reply = MsgBoxResult.Yes Then
                     ' ruleNo is held as a string from the grid cell and converted to Integer for
                     ' the call.
-                    DeleteRule(ruleNo)
+                    Try
+                        DeleteRule(ruleNo)
+                    Catch ex As Exception
+                        Return
+                    End Try
                     ' Called without a rule number, so after a delete no row is reselected.
                     RefreshDGVData()
                     MsgBox("Rule #" + ruleNo + " has been delete.", MsgBoxStyle.OkOnly, "Rule deleted")
