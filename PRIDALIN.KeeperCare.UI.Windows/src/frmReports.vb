@@ -271,7 +271,7 @@ Public Class frmReports
                 Dim reportBus As New TransactionBus
                 Dim machineBinBus As New MachineBinBus
                 Dim productBus As New ProductBus
-                Dim resp As Integer
+                Dim resp As Integer = -1
                 Select Case reportName
                     Case "Usage By Machine"
                         ' Usage reports are sent for the picked date range. The inventory and
