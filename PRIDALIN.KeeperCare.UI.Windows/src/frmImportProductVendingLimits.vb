@@ -96,7 +96,7 @@ Public Class frmImportProductVendingLimits
     Private Sub CSVImportProductVendingLimits(ByVal myCSVPath As String)
         Dim myCounter As Integer = 0
 
-        Dim parser As New FileIO.TextFieldParser(myCSVPath)
+        Using parser As New FileIO.TextFieldParser(myCSVPath)
 
         parser.TextFieldType = FileIO.FieldType.Delimited
 
@@ -140,11 +140,12 @@ Public Class frmImportProductVendingLimits
             End Try
 
         End While
+        End Using
 
         ' myCounter includes the header row, so the number of rules is myCounter - 1. For example,
         ' a header plus three data rows gives myCounter 4 and reports 3 rules.
-        If myCounter > 1 Then
-            MsgBox(myCounter - 1 & " product vending limit rules were processed.", MsgBoxStyle.OkOnly, "Import Completed")
+        If myCounter <> 2 Then
+            MsgBox(Math.Max(myCounter - 1, 0) & " product vending limit rules were processed.", MsgBoxStyle.OkOnly, "Import Completed")
         Else
             MsgBox(myCounter - 1 & " product vending limit rule was processed.", MsgBoxStyle.OkOnly, "Import Completed")
         End If
@@ -235,13 +236,14 @@ Public Class frmImportProductVendingLimits
             Next
 
         Catch ex As Exception
+            myExcelConnection.Close()
             MessageBox.Show("Unexpected error occurs:" & vbCrLf & ex.ToString, "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             Exit Sub
         End Try
 
         ' As in the CSV path, the header row is counted in myCounter and subtracted here.
-        If myCounter > 1 Then
-            MsgBox(myCounter - 1 & " product vending limit rules were processed.", MsgBoxStyle.OkOnly, "Import Completed")
+        If myCounter <> 2 Then
+            MsgBox(Math.Max(myCounter - 1, 0) & " product vending limit rules were processed.", MsgBoxStyle.OkOnly, "Import Completed")
         Else
             MsgBox(myCounter - 1 & " product vending limit rule was processed.", MsgBoxStyle.OkOnly, "Import Completed")
         End If
@@ -518,7 +520,7 @@ Public Class frmImportProductVendingLimits
 
         Dim myCounter As Integer = 0
 
-        Dim parser As New FileIO.TextFieldParser(myCSVPath)
+        Using parser As New FileIO.TextFieldParser(myCSVPath)
 
         parser.TextFieldType = FileIO.FieldType.Delimited
 
@@ -548,6 +550,7 @@ Public Class frmImportProductVendingLimits
             End Try
 
         End While
+        End Using
 
         Return "FINE"
 
@@ -611,6 +614,7 @@ Public Class frmImportProductVendingLimits
             Next
 
         Catch ex As Exception
+            myExcelConnection.Close()
             MessageBox.Show("Unexpected error occurs:" & vbCrLf & ex.ToString, "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             Return "FAIL"
         End Try
@@ -639,6 +643,11 @@ Public Class frmImportProductVendingLimits
         Dim myNumber As Integer
         Dim styleAllowable As NumberStyles = NumberStyles.Currency
         Dim formatProvider As CultureInfo = CultureInfo.CurrentCulture
+
+        If CurrentRecord.Length < mySize Then
+            MessageBox.Show("Line " & mycounter & " has " & CurrentRecord.Length & " fields but " & mySize & " are expected." & vbCrLf & "Please fix the file and try again.", "Import Aborted", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            Return "FAIL"
+        End If
 
         'check headers - starts
         If mycounter = 1 Then
