@@ -84,4 +84,24 @@ Public Class GridEditTests
         End Using
     End Sub
 
+    ''' <summary>The members grid of the group picked in Groups holds each member's UserNo in its User lookup and shows the Name.</summary>
+    <Fact>
+    Public Sub GroupMembersShowTheirNames()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 12)
+        Dim groupNo = ReportViewerData.Sql("INSERT INTO Groups (GroupName, LastModified) OUTPUT inserted.GroupNo VALUES (@p0, @p1)", "A" & tag, Now)
+        Dim cardNo = ReportViewerData.Sql("INSERT INTO Cards (Active, Id, PIN, LastModified) OUTPUT inserted.CardNo VALUES (1, @p0, '1234', @p1)", tag, Now)
+        Dim userNo = ReportViewerData.Sql("INSERT INTO Users (Active, Name, CardNo, LastModified, Supervisor) OUTPUT inserted.UserNo VALUES (1, @p0, @p1, @p2, 0)", "U" & tag, cardNo, Now)
+        ReportViewerData.Sql("INSERT INTO GroupUsers (GroupNo, UserNo, LastModified) VALUES (@p0, @p1, @p2)", groupNo, userNo, Now)
+        Using form As New frmGroups
+            form.Show()
+            Dim groupsCB = CType(form.Controls.Find("GroupsCB", True)(0), ComboBox)
+            groupsCB.SelectedValue = groupNo
+            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(groupsCB, {EventArgs.Empty})
+            Dim grid = CType(form.Controls.Find("GroupUsersDGV", True)(0), DataGridView)
+            Dim row = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Not r.IsNewRow)
+            Assert.Equal(userNo, row.Cells("UserNoDGVC").Value)
+            Assert.Equal("U" & tag, row.Cells("UserNoDGVC").FormattedValue)
+        End Using
+    End Sub
+
 End Class
