@@ -109,8 +109,8 @@ Public Class frmImportVendors
             End Try
         End While
         End Using
-        ' mycounter includes the header row, so the count shown is mycounter - 1 (never below 0). For example, a
-        ' header and 3 vendor rows give mycounter 4 and show "3 vendors were imported".
+        ' mycounter includes the header row, so the count shown is mycounter - 1, never below 0. For
+        ' example, a header and 3 vendor rows give mycounter 4 and show "3 vendors were imported".
         If mycounter <> 2 Then
             MsgBox(CStr(Math.Max(mycounter - 1, 0)) & " vendors were imported.", MsgBoxStyle.OkOnly, "Import Completed")
         Else
