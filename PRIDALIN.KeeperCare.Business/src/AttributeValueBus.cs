@@ -187,6 +187,7 @@ namespace PRIDALIN.KeeperCare.Business
 
                             // delete it
                             pridalinDataSetSingleton.AttributeValuesTableAdapter.Delete(av.AttributeValueNo, av.AttributeNo, av.Value, av.ValueType, av.ParentAttributeValueNo, av.ParentEligible, av.LastModified);
+                            pridalinDataSetSingleton.PRIDALINDataSet.AttributeValues.RemoveAttributeValuesRow(av);
                         }
                     }
                 }

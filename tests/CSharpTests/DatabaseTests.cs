@@ -14,7 +14,8 @@ namespace PRIDALIN.KeeperCare.CSharpTests
     /// The database as PRIDALINDataSetSingleton uses it (through the SQL Server stand-in started by
     /// run.sh): rows saved by the table adapters get the database's keys, a vend is recorded against
     /// them, a row changed by someone else since it was read is not overwritten, a location with a
-    /// child is not deleted, and deleting a location that was never stored deletes nothing.
+    /// child is not deleted, deleting a location that was never stored deletes nothing, and a
+    /// location added again after its delete is deleted again.
     /// </summary>
     public class DatabaseTests
     {
@@ -139,6 +140,20 @@ namespace PRIDALIN.KeeperCare.CSharpTests
 
             bus.DeleteLocation(new List<string> { "New Node", tag, customer });
             Assert.Equal(count, ReportMail.Sql("SELECT COUNT(*) FROM AttributeValues"));
+        }
+
+        [Fact]
+        public void LocationAddedAgainAfterItsDeleteIsDeletedAgain()
+        {
+            singleton.Fill_All();
+            var bus = new AttributeValueBus();
+            string customer = bus.GetAttributeValue("Customer Name");
+            for (int round = 0; round < 2; round++)
+            {
+                bus.AddOrUpdateLocation("New Node", tag, new List<string> { tag, customer });
+                bus.DeleteLocation(new List<string> { tag, customer });
+                Assert.Equal(0, ReportMail.Sql("SELECT COUNT(*) FROM AttributeValues WHERE Value = @p0", tag));
+            }
         }
     }
 }
