@@ -736,7 +736,7 @@ namespace PRIDALIN.KeeperCare.Business
             int RowCount = 0;
 
             // Check for Krib Companion Card
-            sFilter = string.Format("MachineNo = {0} AND Bin = {1}", machineNo, 197);
+            sFilter = string.Format("MachineNo = {0} AND Bin = {1}", machineNo, 297);
             RowCount = pridalinDataSetSingleton.PRIDALINDataSet.MachineBins.Select(sFilter).Length;
 
             if (RowCount == 1)
