@@ -108,7 +108,7 @@ namespace PRIDALIN.KeeperCare.Business
 				log.ErrorFormat(logMessage + ": {0}", error);
 
 				myConnectionSQL.Close();
-				return;
+				throw;
 			}
 
 			//Recalc Cur Qt
@@ -150,8 +150,7 @@ namespace PRIDALIN.KeeperCare.Business
 				myCommand2.Parameters.AddWithValue("@Bin", bin);
 
 				// The UPDATE returns no result set, so the return value of ExecuteScalar is
-				// ignored. A failure is logged and not thrown, so the caller cannot tell whether
-				// the bin was saved.
+				// ignored. A failure is logged and thrown on to the caller.
 				myCommand2.ExecuteScalar();
 
 				myConnectionSQL2.Close();
@@ -163,6 +162,7 @@ namespace PRIDALIN.KeeperCare.Business
 				log.ErrorFormat(logMessage + ": {0}", error);
 
 				myConnectionSQL2.Close();
+				throw;
 			}
 
 		}
