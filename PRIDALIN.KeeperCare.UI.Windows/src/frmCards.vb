@@ -333,7 +333,9 @@ Public Class frmCards
 
     Private Sub AddBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddBtn.Click
         log.DebugFormat("{0} event handler fired.", Reflection.MethodBase.GetCurrentMethod.Name)
-        If AvailableCardsDGV.SelectedRows.Count > 0 Then
+        If Me.MachinesCB.SelectedValue Is Nothing Then
+            MessageBox.Show("Please select a machine.", "ERROR", MessageBoxButtons.OK)
+        ElseIf AvailableCardsDGV.SelectedRows.Count > 0 Then
             Dim machineNo As Integer = CInt(Me.MachinesCB.SelectedValue.ToString)
             For Each gRow As DataGridViewRow In AvailableCardsDGV.SelectedRows
                 Dim cardNo As Integer = CInt(gRow.Cells("CardNoDGVC").Value)
@@ -362,7 +364,7 @@ Public Class frmCards
                     Else
                         Dim msg As String = String.Format("Card [{0}] is already assigned to machine [{1}].", _
                             gRow.Cells("IdDGVC").Value, _
-                            MachineCardsDGV.SelectedRows(0).Cells("IdDGVC").Value)
+                            Me.MachinesCB.Text)
                         MessageBox.Show(msg, "ERROR", MessageBoxButtons.OK)
                     End If
                 Else

@@ -23,6 +23,20 @@ Public Class GridNewRowTests
         End Using
     End Sub
 
+    ''' <summary>A started timer that answers each message box with the result and adds its title to titles.</summary>
+    Friend Shared Function Answer(ByVal result As DialogResult, Optional ByVal titles As List(Of String) = Nothing) As Timer
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   Dim box = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().DeclaringType Is GetType(MessageBox))
+                                   If box IsNot Nothing Then
+                                       titles?.Add(box.Text)
+                                       box.DialogResult = result
+                                   End If
+                               End Sub
+        timer.Start()
+        Return timer
+    End Function
+
     <Fact>
     Public Sub MachineTypedIntoTheNewRowIsSavedWithItsBinsWhenTheRowIsLeft()
         Dim name = "M" & Guid.NewGuid().ToString("N").Substring(0, 12)
