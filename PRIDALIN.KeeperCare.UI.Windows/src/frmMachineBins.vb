@@ -273,7 +273,9 @@ Public Class frmMachineBins
         log.DebugFormat("ShowKeeperBins for selected machine = {0}", currentMachineNo)
 
         'Show Bins
-        KeeperGB.Controls.Clear()
+        While KeeperGB.Controls.Count > 0
+            KeeperGB.Controls(0).Dispose()
+        End While
         ' Bins are numbered row by row. With 40 px cells and 5 px padding, row 2 column 3 is bin
         ' 22 at (96, 63), and the whole grid is bins 10-79.
         Dim binNo As Integer = binNoStart
@@ -295,7 +297,9 @@ Public Class frmMachineBins
 
         'Show Bins
         Dim endBinNo As Integer = module2DGBWidth + binNoStart
-        KeeperGB.Controls.Clear()
+        While KeeperGB.Controls.Count > 0
+            KeeperGB.Controls(0).Dispose()
+        End While
         Dim binNo As Integer = binNoStart
 
         'show keeper 3D bins
@@ -335,7 +339,9 @@ Public Class frmMachineBins
         log.DebugFormat("ShowKribBins for selected machine = {0}", currentMachineNo)
 
         'Show Bins
-        KeeperGB.Controls.Clear()
+        While KeeperGB.Controls.Count > 0
+            KeeperGB.Controls(0).Dispose()
+        End While
         Dim binNo As Integer = binNoStart
 
         ' Krib bins are numbered down each column, then across: column 1 holds 10-19, column 2
@@ -447,7 +453,9 @@ Public Class frmMachineBins
         ' This Boolean is True when the machine has no companions.
         Dim numKribCompanion As Boolean = (Me.GetKribCompanionCount = 0)
 
-        KribCompanionGB.Controls.Clear()
+        While KribCompanionGB.Controls.Count > 0
+            KribCompanionGB.Controls(0).Dispose()
+        End While
 
         If numKribCompanion Then
             KribCompanionGB.Hide()
@@ -507,8 +515,9 @@ Public Class frmMachineBins
 
         'Show modules
         Dim moduleCount As Integer = GetModuleCount()
-        ' For example, a Keeper with 2 modules is 505 + 2*(98+5) = 711 px wide.
-        Me.Width = keeperWidth + (moduleCount * (moduleGBWidth + moduleGBPaddingX))
+        ' The modules widen the form set for the type and its companion. For example, a Keeper
+        ' with 2 modules is 505 + 2*(98+5) = 711 px wide.
+        Me.Width += moduleCount * (moduleGBWidth + moduleGBPaddingX)
         Me.CenterToScreen()
 
         'Dispose all modulesGB
@@ -675,8 +684,8 @@ Public Class frmMachineBins
     End Sub
 
     ''' <summary>
-    ''' The result holds only if every module adds exactly 50 rows on top of the Keeper rows. That
-    ''' is why modules are added whole and only the last one is deleted.
+    ''' The result holds only if every module adds exactly 50 rows from bin 800 on. That is why
+    ''' modules are added whole and only the last one is deleted.
     ''' </summary>
     Private Function GetModuleCount() As Integer
 
@@ -685,11 +694,11 @@ Public Class frmMachineBins
         '2 columns by 11 rows are drawers.  Remaining 1 column by 20 rows are lockers
         'On all modules bin number of lockers is drawer + 40
         'This function return number of drawers and lockers for all modules
-        Dim filter As String = String.Format("MachineNo = {0}", currentMachineNo)
-        ' With 70 Keeper rows and two modules, the machine has 170 rows and the result is 2.
+        Dim filter As String = String.Format("MachineNo = {0} AND Bin >= {1}", currentMachineNo, moduleDrawerNoStart)
+        ' With two modules, the machine has 100 rows from bin 800 on and the result is 2.
         Dim rows As PRIDALINDataSet.MachineBinsRow() = pridalinDSSingleton.PRIDALINDataSet.MachineBins.Select(filter)
-        'first 70 rows are Keeper Bins 
-        Return ((rows.Length - 70) / 50)
+        'module bins start at 800, after the Keeper bins and companions
+        Return (rows.Length / 50)
 
     End Function
 
@@ -840,6 +849,7 @@ Public Class frmMachineBins
         Dim key As String = String.Format("Module{0}GB", moduleNo)
         Dim moduleGB As GroupBox = Me.Controls.Item(key)
         Me.Controls.Remove(moduleGB)
+        If moduleGB IsNot Nothing Then moduleGB.Dispose()
     End Sub
 
     Private Sub ResetBinInformation()
@@ -1160,11 +1170,10 @@ Public Class frmMachineBins
 
             Dim filter As String = String.Format("MachineNo = {0} AND Bin = {1}", currentMachineNo, BinValueLbl.Text)
             ' Select(...)(0) throws when the bin has no row or BinValueLbl is "###". The outer
-            ' Catch then ends the save without a message.
+            ' Catch then shows the error.
             Dim row As PRIDALINDataSet.MachineBinsRow = pridalinDSSingleton.PRIDALINDataSet.MachineBins.Select(filter)(0)
 
-            ' An empty quantity box makes Convert.ToInt32 throw, which also ends in the silent
-            ' Catch.
+            ' An empty quantity box makes Convert.ToInt32 throw, which also ends in the Catch.
             Dim currentQty As Integer = Convert.ToInt32(QtyValueTB.Text)
             Dim maxQty As Integer = Convert.ToInt32(MaxQtyTB.Text)
             ' The quantity must lie between 0 and Max Qty inclusive. For example, a max of 20
@@ -1208,7 +1217,9 @@ Public Class frmMachineBins
                 MessageBox.Show(msg, "Invalid Entry", MessageBoxButtons.OK)
             End If
 
-        Catch
+        Catch ex As Exception
+            System.Windows.Forms.Cursor.Current = Cursors.Default
+            MessageBox.Show("Save failed with the error below:" & vbCrLf & ex.Message, "Save", MessageBoxButtons.OK)
         End Try
 
     End Sub
