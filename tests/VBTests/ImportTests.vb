@@ -20,15 +20,7 @@ Public Class ImportTests
         Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllText(file, firstHeader & vbCrLf)
         Dim titles As New List(Of String)
-        Using form = CType(Activator.CreateInstance(formType), Form), answer As New Timer With {.Interval = 200}
-            AddHandler answer.Tick, Sub()
-                                        Dim box = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().DeclaringType Is GetType(MessageBox))
-                                        If box IsNot Nothing Then
-                                            titles.Add(box.Text)
-                                            box.DialogResult = DialogResult.Yes
-                                        End If
-                                    End Sub
-            answer.Start()
+        Using form = CType(Activator.CreateInstance(formType), Form), answer = GridNewRowTests.Answer(DialogResult.Yes, titles)
             form.Show()
             form.Controls.Find("Import" & name & "TextBox", True)(0).Text = file
             CType(form.Controls.Find("Import" & name & "Import", True)(0), Button).PerformClick()
